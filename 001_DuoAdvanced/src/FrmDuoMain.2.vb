@@ -38,13 +38,10 @@ Partial Public Class FrmDuoMain
     Dim startStreamFrom As Long = 0
     'Sync
     Dim filename As String
-    Dim filePreset = False
-    Dim fileNamePreset = ""
     Private arg1 As String = ""
     Private arg2 As String = ""
     'Move window
     Dim myMargins As New MARGINS
-    Dim formIsBeingMoved = False
 
     ''' <summary>
     ''' Field order and Integer size must match the native MARGINS layout passed to

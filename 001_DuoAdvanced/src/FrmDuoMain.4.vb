@@ -2,9 +2,6 @@ Imports System.Configuration
 Imports System.IO
 Imports System.Threading
 Imports Microsoft.Win32
-Imports VidGrab.TVideoSource
-Imports VidGrab.TNetworkStreamingType
-Imports VidGrab.TNetworkStreaming
 
 Partial Public Class FrmDuoMain
     Inherits System.Windows.Forms.Form

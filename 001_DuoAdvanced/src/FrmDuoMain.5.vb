@@ -10,8 +10,6 @@ Imports StringEnum
 Partial Public Class FrmDuoMain
     Inherits System.Windows.Forms.Form
 
-    Dim filePreset As Boolean
-
 #Region "Menu clicks"
 
 #Region "File -menu"

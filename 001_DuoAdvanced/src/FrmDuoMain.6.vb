@@ -234,18 +234,6 @@ Partial Public Class FrmDuoMain
         End If
     End Sub
 
-    ''' <summary>
-    ''' The fields must stay in this order (left, right, top, bottom), as four 32-bit integers, to
-    ''' match the native MARGINS layout when marshalled; Visual Basic structures default to
-    ''' sequential layout.
-    ''' </summary>
-    Public Structure MARGINS
-        Public cxLeftWidth As Int32
-        Public cxRightWidth As Int32
-        Public cyTopHeight As Int32
-        Public cyBottomHeight As Int32
-    End Structure
-
 End Class
 
 ''' <summary>

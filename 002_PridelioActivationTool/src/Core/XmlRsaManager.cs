@@ -18,7 +18,7 @@ namespace Pridelio.ActivationTool.Core
         /// Base64 of a CSP key blob read by ImportCspBlob; it must stay in that blob format, not
         /// XML or PEM.
         /// </summary>
-        private readonly string _publicKey = "CgIAAACkAABSU0ExAAQAAAEAAQCBon399eQkTIqPL4hIJ1Bo6gRFKezHzOzIB87AJiyKHnl69KDM/Pg2nKwJNca6XiA4mzFJ69/wUf6yy+pjnQKxLHbT5MPq40yhjdTHuo6v0p7LcNUZs5e+kkN/qlEVSaaR8ukwUkXysDIkgEFP9QTW23QDnLJ/FSf+7sgWs2fbKnL9Hr4y62KHgmCQ2x8kaAnanV5WJ/qiekqVoUSTUI5bSEZjfCfbLues3GfQu5sIY2UE1HNfBidsLDik7AnA9/lSit2d4gsLwwHApQQxePrCvetSIpvp8sHc0sXBZIlkztnmFnZMuLxd+0nkG8SDL/Ufs46EqEHdPO5pb44BzDLj";
+        private readonly string _publicKey = "BgIAAACkAABSU0ExAAQAAAEAAQCBon399eQkTIqPL4hIJ1Bo6gRFKezHzOzIB87AJiyKHnl69KDM/Pg2nKwJNca6XiA4mzFJ69/wUf6yy+pjnQKxLHbT5MPq40yhjdTHuo6v0p7LcNUZs5e+kkN/qlEVSaaR8ukwUkXysDIkgEFP9QTW23QDnLJ/FSf+7sgWs2fbKnL9Hr4y62KHgmCQ2x8kaAnanV5WJ/qiekqVoUSTUI5bSEZjfCfbLues3GfQu5sIY2UE1HNfBidsLDik7AnA9/lSit2d4gsLwwHApQQxePrCvetSIpvp8sHc0sXBZIlkztnmFnZMuLxd+0nkG8SDL/Ufs46EqEHdPO5pb44BzDLj";
 
         #region constructors
 
