@@ -85,7 +85,7 @@ Partial Class FrmDuoMain
     ''' covering a 400 by 300 form takes 401 and 301. The returned region handle must be freed with
     ''' DeleteObject unless it is passed to SetWindowRgn, which hands it to the system.
     ''' </summary>
-    Private Declare Function CreateRoundRectRgn Lib "gdi32.dll" (ByVal nLeftRect As Integer, ByVal nTopRect As Integer, ByVal nRightRect As Integer, ByVal nBottomRect As Integer, ByVal nWidthEllipse As Integer, ByVal nHeightEllipse As Integer) As Integer
+    Private Declare Function CreateRoundRectRgn Lib "gdi32.dll" (ByVal nLeftRect As Integer, ByVal nTopRect As Integer, ByVal nRightRect As Integer, ByVal nBottomRect As Integer, ByVal nWidthEllipse As Integer, ByVal nHeightEllipse As Integer) As IntPtr
     ''' <summary>
     ''' Returns nonzero on success. A region already handed to a window by SetWindowRgn must not be
     ''' freed here.

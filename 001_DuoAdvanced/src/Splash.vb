@@ -7,7 +7,7 @@ Public Class Splash
         ByVal nRightRect As Integer, _
         ByVal nBottomRect As Integer, _
         ByVal nWidthEllipse As Integer, _
-        ByVal nHeightEllipse As Integer) As Integer
+        ByVal nHeightEllipse As Integer) As IntPtr
 
 
     Private Declare Function DeleteObject _

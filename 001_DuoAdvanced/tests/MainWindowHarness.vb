@@ -19,9 +19,13 @@ Friend Module Harness
     Function OpenMainWindow(Optional ByVal arg1 As String = "", Optional ByVal arg2 As String = "") As FrmDuoMain
         Directory.SetCurrentDirectory(ProgramFolder)
         loc = New Localization(Path.Combine(ProgramFolder, "SignLab.resx"))
-        Dim form As New FrmDuoMain(arg1, arg2)
-        form.Show()
-        Application.DoEvents()
+        Dim form As FrmDuoMain = Nothing
+        ' On a first start there are no saved default settings, and the window says so.
+        Answer(DialogResult.OK, Sub()
+                                    form = New FrmDuoMain(arg1, arg2)
+                                    form.Show()
+                                    Application.DoEvents()
+                                End Sub)
         Return form
     End Function
 
