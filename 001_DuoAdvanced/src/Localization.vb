@@ -29,7 +29,7 @@ Class Localization
             ' Try to read resource file
             Texts = New Resources.ResXResourceSet(resxFileName)
             ' If successfull, get culture name
-            Dim cultureString As String = resxFileName.Split(CChar("."))(1)
+            Dim cultureString As String = Path.GetFileName(resxFileName).Split(CChar("."))(1)
             ' Check if valid culture identifier
             If (IsValidCultureIdentifier(cultureString)) Then
                 CultureID = cultureString
