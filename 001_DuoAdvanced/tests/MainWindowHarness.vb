@@ -65,6 +65,14 @@ Friend Module Harness
     End Sub
 
     ''' <summary>
+    ''' Picks a file in one of the program's file dialogs, as if the user had chosen it.
+    ''' </summary>
+    Sub ChooseFile(ByVal dialog As FileDialog, ByVal fileName As String)
+        dialog.FileName = fileName
+        GetType(FileDialog).GetMethod("OnFileOk", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(dialog, {New ComponentModel.CancelEventArgs()})
+    End Sub
+
+    ''' <summary>
     ''' Writes a PCM WAV of silence (8 kHz, 16-bit, mono) that lasts the given seconds.
     ''' </summary>
     Function MakeWav(ByVal fileName As String, ByVal seconds As Double) As String

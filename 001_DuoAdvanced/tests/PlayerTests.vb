@@ -1,4 +1,3 @@
-Imports System.ComponentModel
 Imports System.IO
 Imports System.Reflection
 
@@ -13,11 +12,6 @@ Public Class PlayerTests
         Directory.CreateDirectory(wavFolder)
     End Sub
 
-    ' Picks a file in one of the program's open dialogs, as if the user had chosen it.
-    Private Shared Sub ChooseFile(ByVal dialog As FileDialog, ByVal fileName As String)
-        dialog.FileName = fileName
-        GetType(FileDialog).GetMethod("OnFileOk", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(dialog, {New CancelEventArgs()})
-    End Sub
 
     ' Settings without password protection, as a fresh install leaves them after removing it.
     Private Shared Sub NoPassword()

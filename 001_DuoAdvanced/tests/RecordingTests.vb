@@ -1,4 +1,3 @@
-Imports System.ComponentModel
 Imports System.IO
 Imports System.Reflection
 Imports System.Threading
@@ -17,11 +16,6 @@ Public Class RecordingTests
         My.Settings.UserModifiedSettings = True
     End Sub
 
-    ' Picks a file in one of the program's file dialogs, as if the user had chosen it.
-    Private Shared Sub ChooseFile(ByVal dialog As FileDialog, ByVal fileName As String)
-        dialog.FileName = fileName
-        GetType(FileDialog).GetMethod("OnFileOk", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(dialog, {New CancelEventArgs()})
-    End Sub
 
     ' Drags a trim bar to value, as the user would.
     Private Shared Sub Drag(ByVal bar As TrackBar, ByVal value As Integer)

@@ -1,7 +1,5 @@
-Imports System.ComponentModel
 Imports System.IO
 Imports System.Net.Sockets
-Imports System.Reflection
 
 ''' <summary>
 ''' The transmitting tab, btnGotransmit and the Network media menu, through the main window as the
@@ -23,11 +21,6 @@ Public Class StreamingTests
 
     Public Sub Dispose() Implements IDisposable.Dispose
         My.Settings.Enablestream = enablestreamBefore
-    End Sub
-
-    Private Shared Sub ChooseFile(ByVal dialog As FileDialog, ByVal fileName As String)
-        dialog.FileName = fileName
-        GetType(FileDialog).GetMethod("OnFileOk", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(dialog, {New CancelEventArgs()})
     End Sub
 
     ' Reads until the sender closes; the count of bytes received.
