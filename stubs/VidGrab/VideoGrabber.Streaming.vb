@@ -250,15 +250,9 @@ Namespace VidGrab
             ClosePlayer()
             _receiver = client
             PlayerDuration = 0
-            _position = 0
-            _rangeStart = 0
-            _rangeStop = 0
-            _state = TPlayerState.psStopped
-            RaiseEvent OnPlayerOpened(Me, EventArgs.Empty)
-            RaiseStateChanged(TPlayerState.psClosed)
+            PlayerOpened()
             Dim reader As New Thread(Sub() Receive(client)) With {.IsBackground = True}
             reader.Start()
-            If AutoStartPlayer Then RunPlayer()
         End Sub
 
         ' A network stream has no length for the play timer to run to: playing only shows the state.

@@ -414,13 +414,7 @@ Namespace VidGrab
                     _VideoHeight = props.VideoHeight
                 End If
             End Using
-            _position = 0
-            _rangeStart = 0
-            _rangeStop = 0
-            _state = TPlayerState.psStopped
-            RaiseEvent OnPlayerOpened(Me, EventArgs.Empty)
-            RaiseStateChanged(TPlayerState.psClosed)
-            If AutoStartPlayer Then RunPlayer()
+            PlayerOpened()
             Return True
         End Function
 
@@ -542,6 +536,17 @@ Namespace VidGrab
             Dim old As TPlayerState = _state
             _state = state
             RaiseStateChanged(old)
+        End Sub
+
+        ' A player just opened: at its start, stopped, and running at once with AutoStartPlayer.
+        Private Sub PlayerOpened()
+            _position = 0
+            _rangeStart = 0
+            _rangeStop = 0
+            _state = TPlayerState.psStopped
+            RaiseEvent OnPlayerOpened(Me, EventArgs.Empty)
+            RaiseStateChanged(TPlayerState.psClosed)
+            If AutoStartPlayer Then RunPlayer()
         End Sub
 
         Private Sub RaiseStateChanged(old As TPlayerState)
