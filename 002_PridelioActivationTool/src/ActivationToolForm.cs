@@ -57,6 +57,11 @@ namespace Pridelio.ActivationTool
         /// </summary>
         internal Func<string> ChooseRequestFile;
 
+        /// <summary>
+        /// Checks a licence's signature with the built-in key.
+        /// </summary>
+        internal XmlRsaManager RsaManager = new XmlRsaManager();
+
         private readonly string _productGuid = ConfigurationManager.AppSettings["CompanyName.Tapi"];
 
         #endregion properties
@@ -163,7 +168,9 @@ namespace Pridelio.ActivationTool
 
         private void SaveLicense(string licenseText)
         {
-            var license = new XmlDocument();
+            // Read as the main program reads the saved file, whitespace kept, so that what is verified
+            // here is what it verifies.
+            var license = new XmlDocument { PreserveWhitespace = true };
             try
             {
                 license.LoadXml(licenseText);
@@ -173,7 +180,7 @@ namespace Pridelio.ActivationTool
                 LoggerHelper.LogError(ex.Message, ex);
             }
 
-            if (!new XmlRsaManager().VerifyXmlSignature(license))
+            if (!RsaManager.VerifyXmlSignature(license))
             {
                 ShowInfo(Resources.ErrorTokenIsNotValid);
                 return;
@@ -182,7 +189,7 @@ namespace Pridelio.ActivationTool
             try
             {
                 Directory.CreateDirectory(LicenseFolder);
-                license.Save(Path.Combine(LicenseFolder, _productGuid + ".xml"));
+                File.WriteAllText(Path.Combine(LicenseFolder, _productGuid + ".xml"), licenseText);
             }
             catch (Exception ex)
             {

@@ -1,12 +1,17 @@
 using Pridelio.ActivationTool;
+using Pridelio.ActivationTool.Core;
 using Pridelio.ActivationTool.Properties;
 using Pridelio.LicenseService;
 using System;
 using System.Collections.Generic;
 using System.IO;
+using System.Linq;
 using System.Net;
 using System.Net.Sockets;
+using System.Text;
+using System.Threading.Tasks;
 using System.Windows.Forms;
+using System.Xml;
 using Xunit;
 
 namespace PridelioActivationTool.Tests
@@ -30,13 +35,73 @@ namespace PridelioActivationTool.Tests
         /// </summary>
         private static List<string> Activate(string token, string serviceAddress, string requestFile, params string[] buttons)
         {
-            using (var form = new ActivationToolForm())
+            return Activate(new ActivationToolForm(), token, serviceAddress, requestFile, buttons);
+        }
+
+        private static List<string> Activate(ActivationToolForm form, string token, string serviceAddress, string requestFile, params string[] buttons)
+        {
+            using (form)
             {
                 form.ServiceAddress = serviceAddress;
                 form.ChooseRequestFile = () => requestFile;
                 form.Show();
                 form.Controls.Find("tokenTextBox", false)[0].Text = token;
                 return DialogAnswerer.Answer(((Button) form.Controls.Find("activateButton", false)[0]).PerformClick, buttons);
+            }
+        }
+
+        /// <summary>
+        /// Stands in for the built-in key, for which no test has a licence: it passes a document read
+        /// as the main program reads the saved file, whitespace kept.
+        /// </summary>
+        private class WhitespaceKeptCheck : XmlRsaManager
+        {
+            internal override bool VerifyXmlSignature(XmlDocument doc)
+            {
+                return doc.PreserveWhitespace;
+            }
+        }
+
+        /// <summary>
+        /// Answers one request at address with status and body.
+        /// </summary>
+        private static HttpListener Serve(string address, int status, string body)
+        {
+            var listener = new HttpListener();
+            listener.Prefixes.Add(address);
+            listener.Start();
+            Task.Run(() =>
+            {
+                HttpListenerContext context = listener.GetContext();
+                byte[] bytes = Encoding.UTF8.GetBytes(body);
+                context.Response.StatusCode = status;
+                context.Response.OutputStream.Write(bytes, 0, bytes.Length);
+                context.Response.Close();
+            });
+            return listener;
+        }
+
+        [Fact]
+        public void AVerifiedLicenceIsSavedAsTheServiceSentIt()
+        {
+            const string answer = "<?xml version=\"1.0\"?>\n<License>\n    <swid>1</swid>\n\t<edition/>  <Signature xmlns=\"http://www.w3.org/2000/09/xmldsig#\" />\n</License>\n";
+            string address = FreeAddress();
+            string folder = ActivationToolForm.LicenseFolder;
+            ActivationToolForm.LicenseFolder = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString())).FullName;
+            try
+            {
+                using (Serve(address, 200, answer))
+                {
+                    Assert.Equal(new[] { Resources.LicenseValidationMessageText },
+                        Activate(new ActivationToolForm { RsaManager = new WhitespaceKeptCheck() }, "TOKEN-1", address, null));
+                }
+
+                Assert.Equal(Encoding.UTF8.GetBytes(answer), File.ReadAllBytes(Directory.GetFiles(ActivationToolForm.LicenseFolder).Single()));
+            }
+            finally
+            {
+                Directory.Delete(ActivationToolForm.LicenseFolder, true);
+                ActivationToolForm.LicenseFolder = folder;
             }
         }
 
