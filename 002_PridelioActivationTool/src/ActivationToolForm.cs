@@ -87,7 +87,9 @@ namespace Pridelio.ActivationTool
                 LoggerHelper.LogError(ex.Message, ex);
                 var validationResult = new ValidationResult { ErrorMessage = Resources.ErrorTokenIsNotValid };
                 ExceptionExtensions.InitValidationResultFromException(validationResult, ex);
-                ShowInfo(string.Format("{0} ({1} {2}.{3})", validationResult.ErrorMessage, Resources.ErrorMessageTitle, validationResult.ErrorCode, validationResult.ErrorSubCode));
+                // The detailed message's divider is HTML; the box is a plain Label, so it shows as lines.
+                string message = validationResult.ErrorMessage.Replace("<br/>", Environment.NewLine).Replace("&nbsp;", " ");
+                ShowInfo(string.Format("{0} ({1} {2}.{3})", message, Resources.ErrorMessageTitle, validationResult.ErrorCode, validationResult.ErrorSubCode));
             }
             catch (WebException ex)
             {

@@ -24,6 +24,13 @@ namespace Pridelio.ActivationTool
         {
             InitializeComponent();
             label1.Text = mess;
+            // A message taller than the label, once wrapped to its width, grows the box downwards.
+            int extra = Math.Max(0, label1.GetPreferredSize(new Size(label1.Width, 0)).Height - label1.Height);
+            label1.Height += extra;
+            pictureBox1.Height += extra;
+            button1.Top += extra;
+            picFooter.Top += extra;
+            this.Height += extra;
             // Overrides the designer's SystemColors.Control hover colours, which equal the
             // TransparencyKey and would make the button see-through.
             button1.FlatAppearance.MouseDownBackColor = Color.FromArgb(201, 202, 203);

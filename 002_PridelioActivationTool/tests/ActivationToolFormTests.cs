@@ -126,6 +126,22 @@ namespace PridelioActivationTool.Tests
         }
 
         [Fact]
+        public void AnAnswerThatIsNoRefusalIsShownAsPlainLinesWithCode01()
+        {
+            string address = FreeAddress();
+            using (Serve(address, 500, "Internal error"))
+            {
+                string[] lines = Activate("TOKEN-1", address, null).Single().Split(new[] { Environment.NewLine }, StringSplitOptions.None);
+
+                Assert.Equal(2, lines.Length);
+                Assert.Contains("500", lines[0]);
+                Assert.StartsWith("   - ", lines[1]);
+                Assert.EndsWith("(" + Resources.ErrorMessageTitle + " 0.1)", lines[1]);
+                Assert.DoesNotContain("&", lines[1]);
+            }
+        }
+
+        [Fact]
         public void WithoutServiceYesSavesTheEncryptedRequestAndNoSavesNone()
         {
             string file = Path.Combine(Path.GetTempPath(), Guid.NewGuid() + ".req");
