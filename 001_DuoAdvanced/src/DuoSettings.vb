@@ -89,8 +89,8 @@ Public Class DuoSettings
                 mainFormRef.VideoGrabber1.RecordingMethod = VidGrab.TRecordingMethod.AVI
                 My.Settings.Recordingmethod1 = VidGrab.TRecordingMethod.AVI
             Case "MPEG1"
-                mainFormRef.VideoGrabber1.RecordingMethod = VidGrab.TRecordingMethod.AVI
-                My.Settings.Recordingmethod1 = VidGrab.TRecordingMethod.AVI
+                mainFormRef.VideoGrabber1.RecordingMethod = VidGrab.TRecordingMethod.MPEG1
+                My.Settings.Recordingmethod1 = VidGrab.TRecordingMethod.MPEG1
         End Select
 
         'Raitakoesetti erottelu

@@ -1,0 +1,78 @@
+Imports System.Security.Cryptography
+
+''' <summary>
+''' The settings dialog, opened from Edit > Settings in the main window as the program builds it.
+''' </summary>
+Public Class SettingsTests
+    Private Const Password As String = "settings password"
+
+    Public Sub New()
+        My.Settings.UserModifiedSettings = True
+        ' The protection as setting this password in the dialog leaves it; OpenUnlocked removes it.
+        My.Settings.Password = Convert.ToBase64String(MD5.Create().ComputeHash(Text.Encoding.Unicode.GetBytes(Password)))
+        My.Settings.IsPassword = True
+    End Sub
+
+    ' Opens Edit > Settings, runs steps on the dialog and closes it; the message boxes that open
+    ' meanwhile are answered OK.
+    Private Shared Sub InSettings(ByVal main As FrmDuoMain, ByVal steps As Action(Of DuoSettings))
+        Dim answer As New Timer With {.Interval = 100}, drive As New Timer With {.Interval = 100}
+        AddHandler answer.Tick, Sub()
+                                    For Each box As Form In Application.OpenForms.Cast(Of Form).Where(Function(f) f.Modal AndAlso f.Visible AndAlso Not TypeOf f Is DuoSettings).ToList()
+                                        box.DialogResult = DialogResult.OK
+                                    Next
+                                End Sub
+        AddHandler drive.Tick, Sub()
+                                   Dim dialog As DuoSettings = Application.OpenForms.OfType(Of DuoSettings).FirstOrDefault()
+                                   If dialog Is Nothing OrElse Not dialog.Visible Then Return
+                                   drive.Stop()
+                                   Try
+                                       steps(dialog)
+                                   Finally
+                                       dialog.Close()
+                                   End Try
+                               End Sub
+        answer.Start()
+        drive.Start()
+        Try
+            main.AsetuksetToolStripMenuItem.PerformClick()
+        Finally
+            answer.Dispose()
+            drive.Dispose()
+        End Try
+    End Sub
+
+    ' Opens the main window and removes the settings' password in the dialog, as the user does.
+    Private Shared Function OpenUnlocked() As FrmDuoMain
+        Dim main As FrmDuoMain = Harness.OpenMainWindow()
+        InSettings(main, Sub(dialog)
+                             dialog.chkEnablepassword.Checked = False
+                             dialog.txtPass1.Text = Password
+                             dialog.btnPasswordOK.PerformClick()
+                         End Sub)
+        Return main
+    End Function
+
+    ' The recording type list, which the dialog keeps to itself.
+    Private Shared Function RecordingType(ByVal dialog As DuoSettings) As ComboBox
+        Return CType(dialog.Controls.Find("ComboRectype", True)(0), ComboBox)
+    End Function
+
+    <Fact>
+    Public Sub Mpeg1AppliedIsSavedAndShownAgain()
+        Dim main As FrmDuoMain = OpenUnlocked()
+        Try
+            InSettings(main, Sub(dialog)
+                                 RecordingType(dialog).SelectedItem = "MPEG1"
+                                 dialog.btnOK.PerformClick()
+                             End Sub)
+            Dim shown As Object = Nothing
+            InSettings(main, Sub(dialog) shown = RecordingType(dialog).SelectedItem)
+            Assert.Equal("MPEG1", shown)
+            My.Settings.Reload()
+            Assert.Equal(VidGrab.TRecordingMethod.MPEG1, My.Settings.Recordingmethod1)
+        Finally
+            main.Close()
+        End Try
+    End Sub
+End Class
