@@ -210,6 +210,7 @@ Public Class DuoSettings
 
         My.Settings.UserModifiedSettings = True
         My.Settings.Save()
+        ReadBindings()
 
         btnOK.Enabled = False
 
@@ -649,6 +650,16 @@ TESTERR:
         loc.ApplyText(lblDefaultSettings, StringEnum.TextId.lblDefaultSettings)
     End Sub
 
+    ' The main window's controls bound to the settings take their new values (Mono's bindings
+    ' don't follow the settings' change notifications).
+    Private Sub ReadBindings()
+        For Each bound As Control In New Control() {mainFormRef.chkPip, mainFormRef.chkMixaudio, mainFormRef.VideoGrabber1}
+            For Each binding As Binding In bound.DataBindings
+                binding.ReadValue()
+            Next
+        Next
+    End Sub
+
     Private Sub btnDefaultSettingsSave_Click(sender As Object, e As EventArgs) Handles btnDefaultSettingsSave.Click
         If Not IsAdmin() Then
             MessageBox.Show("Please restart the program as administrator to save default settings.", "Administrator privileges required", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
@@ -683,6 +694,7 @@ TESTERR:
         If Not My.Settings.copyMachineSettingsToUserSettings() Then
             Exit Sub
         End If
+        ReadBindings()
 
         ' Refresh list values before applying
         btnRefresh.PerformClick()

@@ -1,3 +1,6 @@
+Imports System.IO
+Imports System.IO.IsolatedStorage
+Imports System.Reflection
 Imports System.Security.Cryptography
 
 ''' <summary>
@@ -8,6 +11,7 @@ Public Class SettingsTests
 
     Public Sub New()
         My.Settings.UserModifiedSettings = True
+        My.Settings.Enablepip = True
         ' The protection as setting this password in the dialog leaves it; OpenUnlocked removes it.
         My.Settings.Password = Convert.ToBase64String(MD5.Create().ComputeHash(Text.Encoding.Unicode.GetBytes(Password)))
         My.Settings.IsPassword = True
@@ -73,6 +77,59 @@ Public Class SettingsTests
             Assert.Equal(VidGrab.TRecordingMethod.MPEG1, My.Settings.Recordingmethod1)
         Finally
             main.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub PipSwitchedOffDisablesTheMainWindowsPipAndMixBoxesAtOnce()
+        Dim main As FrmDuoMain = OpenUnlocked()
+        Try
+            Assert.True(main.chkPip.Enabled)
+            InSettings(main, Sub(dialog)
+                                 dialog.chkEnablepip.Checked = False
+                                 dialog.btnOK.PerformClick()
+                             End Sub)
+            Assert.False(main.chkPip.Enabled)
+            Assert.False(main.chkMixaudio.Enabled)
+        Finally
+            main.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub LoadingDefaultsBringsTheSavedDeviceFolderAndTimerBack()
+        Dim main As FrmDuoMain = OpenUnlocked()
+        Dim folder As String = Path.Combine(Path.GetTempPath(), "SettingsTests")
+        Dim shown As String = ""
+        Try
+            ' Saving defaults needs an administrator (root on Mono), as the tests run here.
+            InSettings(main, Sub(dialog)
+                                 dialog.ComboVideodevices.SelectedIndex = 1
+                                 dialog.TxtRecfolder.Text = folder
+                                 dialog.ComboRectimer.SelectedItem = "90"
+                                 dialog.btnDefaultSettingsSave.PerformClick()
+                             End Sub)
+            InSettings(main, Sub(dialog)
+                                 dialog.ComboVideodevices.SelectedIndex = 0
+                                 dialog.TxtRecfolder.Text = Path.GetTempPath()
+                                 dialog.ComboRectimer.SelectedItem = "30"
+                                 dialog.btnOK.PerformClick()
+                             End Sub)
+            InSettings(main, Sub(dialog)
+                                 dialog.btnDefaultSettingsLoad.PerformClick()
+                                 shown = dialog.ComboVideodevices.SelectedIndex & " " & dialog.TxtRecfolder.Text & " " & dialog.ComboRectimer.SelectedItem
+                             End Sub)
+            Assert.Equal(1, main.VideoGrabber1.VideoDevice)
+            Assert.Equal(folder, main.VideoGrabber1.StoragePath)
+            Assert.Equal(90 * 60, main.VideoGrabber1.RecordingTimerInterval)
+            Assert.Equal("1 " & folder & " 90", shown)
+        Finally
+            main.Close()
+            ' The defaults are for all users of the machine: they go again.
+            Dim store = CType(GetType(My.MySettings).GetField("isoStore", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(My.Settings), IsolatedStorageFile)
+            For Each name As String In store.GetFileNames("*")
+                store.DeleteFile(name)
+            Next
         End Try
     End Sub
 End Class
