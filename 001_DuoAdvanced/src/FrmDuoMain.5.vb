@@ -433,6 +433,7 @@ virhe:
                 Dim guilanginfo As GUILanguageInfo = New GUILanguageInfo()
                 guilanginfo.resx_file = fileinfo.FullName
                 Dim cultural_name = fileinfo.Name
+                guilanginfo.isneutral = True
 
                 Try
                     ' The second dot-separated part of the name is the culture identifier, e.g.
@@ -441,8 +442,8 @@ virhe:
                     Dim cult_identifier As String = fileinfo.Name.Split(".")(1)
                     guilanginfo.culture_identifier = cult_identifier
                     ' FirstOrDefault returns Nothing when no culture has that name. NativeName
-                    ' then throws, and the item keeps the file name as its text and the default
-                    ' isneutral.
+                    ' then throws, and the item keeps the file name as its text and counts as
+                    ' neutral, so choosing it applies its texts and leaves the formatting culture.
                     Dim culturalinfo As CultureInfo = CultureInfo.GetCultures(CultureTypes.AllCultures).FirstOrDefault(Function(ci) ci.Name = cult_identifier)
                     cultural_name = culturalinfo.NativeName
                     guilanginfo.isneutral = culturalinfo.IsNeutralCulture
