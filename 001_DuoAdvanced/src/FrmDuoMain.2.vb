@@ -187,12 +187,12 @@ Partial Public Class FrmDuoMain
         End If
     End Sub
 
-    Private Sub Form1_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Activated
+    Private Sub Form1_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Shown
 
         mute1 = False
         mute2 = False
-        ' Activated fires every time the window regains focus, so this reopens arg1 and clears
-        ' both mute flags each time. A nonzero length counts as True.
+        ' Shown fires only the first time the window shows, so arg1 is opened once. A nonzero
+        ' length counts as True.
         If arg1.Length() Then
             videoGrabber1_OpenAssociatedFile(arg1)
         End If

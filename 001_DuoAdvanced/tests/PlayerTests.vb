@@ -24,11 +24,15 @@ Public Class PlayerTests
         Dim wav As String = Harness.MakeWav(Path.Combine(wavFolder, "three.wav"), 3)
         Dim main As FrmDuoMain = Harness.OpenMainWindow(wav)
         Try
-            ' Xvfb has no window manager to activate the window, so it is activated as focus would.
-            Harness.Answer(DialogResult.OK, Sub() GetType(Form).GetMethod("OnActivated", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(main, {EventArgs.Empty}))
             Harness.WaitFor(Function() main.lblDuration1.Text = "00:00:03")
             Assert.Equal(wav, main.statuslabel1a.Text)
             Assert.Equal("Stopped", main.statuslabel1b.Text)
+
+            ' The window is activated again when the Open dialog closes.
+            Dim other As String = Harness.MakeWav(Path.Combine(wavFolder, "two.wav"), 2)
+            ChooseFile(main.OpenFileDialog1, other)
+            GetType(Form).GetMethod("OnActivated", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(main, {EventArgs.Empty})
+            Assert.Equal(other, main.statuslabel1a.Text)
         Finally
             main.Close()
         End Try
