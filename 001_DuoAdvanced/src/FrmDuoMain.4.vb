@@ -690,6 +690,13 @@ Virhe:
 
 #End Region
 
+    Private Sub Panel1_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Panel1.MouseDown
+        If e.Button = System.Windows.Forms.MouseButtons.Left Then
+            formIsBeingMoved = True
+            moveStartPoint = New Point(e.X, e.Y)
+        End If
+    End Sub
+
     Private Sub Panel1_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Panel1.MouseMove
         ' moveStartPoint is in panel coordinates and the panel moves with the form, so each diff
         ' is the step since the last event.

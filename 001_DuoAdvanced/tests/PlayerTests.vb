@@ -39,6 +39,22 @@ Public Class PlayerTests
     End Sub
 
     <Fact>
+    Public Sub DraggingTheTitleStripMovesTheWindowUntilTheButtonIsReleased()
+        Dim main As FrmDuoMain = Harness.OpenMainWindow()
+        Dim mouse = Sub(name As String, x As Integer, y As Integer) GetType(Control).GetMethod(name, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(main.Panel1, {New MouseEventArgs(MouseButtons.Left, 1, x, y, 0)})
+        Try
+            Dim start As Point = main.Location
+            mouse("OnMouseDown", 300, 10)
+            mouse("OnMouseMove", 330, 30)
+            mouse("OnMouseUp", 330, 30)
+            mouse("OnMouseMove", 360, 50)
+            Assert.Equal(New Point(start.X + 30, start.Y + 20), main.Location)
+        Finally
+            main.Close()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub PlayPauseAndStopChangeTheStatusAndPlayingEndsAtTheEnd()
         Dim main As FrmDuoMain = Harness.OpenMainWindow()
         Try
