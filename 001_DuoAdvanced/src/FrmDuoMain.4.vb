@@ -592,7 +592,7 @@ Virhe:
         VideoGrabber2.ClosePlayer()
         btnOpenfile2.Visible = True
         btnLopeta.Enabled = False
-        statuslabel2a.Text = StringEnum.loc.Text(StringEnum.TextId.staPaused, "No file")
+        statuslabel2a.Text = StringEnum.loc.Text(StringEnum.TextId.staNoFile, "No file")
         iswindowsource = False
         chkRechidden.Enabled = True
     End Sub
