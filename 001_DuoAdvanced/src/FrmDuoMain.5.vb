@@ -87,9 +87,10 @@ virhe:
         'set encoding values
         VideoGrabber1.Reencoding_SourceVideoClip = oldpath
         VideoGrabber1.Reencoding_NewVideoClip = newpath
-        ' chkPoistavideo wins over chkPoistaaanet when both are checked. This branch sets only
-        ' UseAudioCompressor, so every other Reencoding_ setting keeps its earlier value.
+        ' chkPoistavideo wins over chkPoistaaanet when both are checked.
         If chkPoistavideo.Checked Then
+            VideoGrabber1.Reencoding_IncludeVideoStream = False
+            VideoGrabber1.Reencoding_IncludeAudioStream = True
             VideoGrabber1.Reencoding_UseAudioCompressor = True
         ElseIf chkPoistaaanet.Checked Then
             VideoGrabber1.Reencoding_Method = VidGrab.TRecordingMethod.rm_AVI

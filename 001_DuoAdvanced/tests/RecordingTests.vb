@@ -84,6 +84,9 @@ Public Class RecordingTests
             Dim trimmed As String = Path.Combine(folder, "trimmed.wav")
             ChooseFile(main.SaveFileDialog1, trimmed)
             Assert.False(main.btnTallenna.Enabled)
+            ' A WAV has no video, so remove video was ticked: the video stream is left out.
+            Assert.False(main.VideoGrabber1.Reencoding_IncludeVideoStream)
+            Assert.True(main.VideoGrabber1.Reencoding_IncludeAudioStream)
             ChooseFile(main.OpenFileDialog1, trimmed)
             Assert.Equal("00:00:10", main.lblDuration1.Text)
             ChooseFile(main.OpenFileDialog1, wav)
