@@ -771,6 +771,8 @@ Err:
     Private Sub chkPip_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkPip.CheckedChanged
         ' Audio files have no picture to overlay, so PiP is refused and the box forced off.
         If rbtnAudio.Checked = True Then
+            ' Unticking the box runs this handler again, which must not refuse a second time.
+            If chkPip.Checked = False Then Exit Sub
             chkPip.CheckState = CheckState.Unchecked
             Dim check = MsgBox(StringEnum.loc.Text(StringEnum.TextId.msgPipNotAvailableForAudio, "PiP cannot be used for audio files."), , Application.ProductName)
 
