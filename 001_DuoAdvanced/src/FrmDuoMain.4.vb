@@ -526,9 +526,10 @@ Virhe:
             statuslabel2b.Text = StringEnum.loc.Text(StringEnum.TextId.staPaused, "Paused")
             btnPlayTransmit.Enabled = True
             btnPause2b.Enabled = False
+        Else
+            statuslabel2b.Text = StringEnum.loc.Text(StringEnum.TextId.staTransmitting, "Transmitting")
         End If
 
-        statuslabel2b.Text = StringEnum.loc.Text(StringEnum.TextId.staTransmitting, "Transmitting")
         lblStreamURL.Text = VideoGrabber2.StreamingURL
         ' Source and stream type choices stay locked while transmitting; the stop handler unlocks
         ' them.

@@ -41,6 +41,7 @@ Public Class StreamingTests
         Try
             main.Tabcontrol1.SelectedTab = main.tabSend
             ChooseFile(main.OpenFileDialog2, Harness.MakeWav(Path.Combine(wavFolder, "send.wav"), 2))
+            Assert.Equal("Paused", main.statuslabel2b.Text)
             Assert.Matches("^mms://[^:/]+:10500$", main.lblStreamURL.Text)
             Using client As New TcpClient("127.0.0.1", 10500)
                 Harness.WaitFor(Function() main.lblClientcount.Text.EndsWith(" 1"))
