@@ -42,7 +42,7 @@ Partial Public Class FrmDuoMain
             psi.Arguments = "culture=" & StringEnum.loc.CultureID
             System.Diagnostics.Process.Start(psi)
         Catch ex As Exception
-            MessageBox.Show(String.Format(StringEnum.loc.Text(StringEnum.TextId.msgLaunchFailed) & vbCrLf & vbCrLf & "{1}", licensesFileName, ex.Message), StringEnum.loc.Text(StringEnum.TextId.msgTitleError), MessageBoxButtons.OK, MessageBoxIcon.Warning)
+            MessageBox.Show(String.Format(StringEnum.loc.Text(StringEnum.TextId.msgLaunchFailed) & vbCrLf & vbCrLf & "{1}", psi.FileName, ex.Message), StringEnum.loc.Text(StringEnum.TextId.msgTitleError), MessageBoxButtons.OK, MessageBoxIcon.Warning)
         End Try
     End Sub
 
