@@ -187,7 +187,7 @@ Partial Public Class FrmDuoMain
         End If
     End Sub
 
-    Private Sub Form1_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Shown
+    Private Sub Form1_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Shown
 
         mute1 = False
         mute2 = False
