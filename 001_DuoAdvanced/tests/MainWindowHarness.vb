@@ -42,9 +42,9 @@ Friend Module Harness
 
     ''' <summary>
     ''' Runs action while a timer answers each modal dialog that opens over owner with answer,
-    ''' noting its title and text in DialogsSeen.
+    ''' noting its title and text in DialogsSeen; typed, if given, goes into its text boxes.
     ''' </summary>
-    Sub Answer(ByVal answer As DialogResult, ByVal action As Action)
+    Sub Answer(ByVal answer As DialogResult, ByVal action As Action, Optional ByVal typed As String = Nothing)
         Dim timer As New System.Windows.Forms.Timer With {.Interval = 100}
         AddHandler timer.Tick,
             Sub()
@@ -52,6 +52,7 @@ Friend Module Harness
                     If open.Modal AndAlso open.Visible Then
                         Dim field = open.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
                         DialogsSeen.Add(open.Text & ": " & If(field Is Nothing, "", CStr(field.GetValue(open))))
+                        If typed IsNot Nothing Then open.Controls.OfType(Of TextBox)().ToList().ForEach(Sub(box) box.Text = typed)
                         open.DialogResult = answer
                     End If
                 Next

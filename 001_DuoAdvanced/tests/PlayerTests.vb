@@ -76,6 +76,34 @@ Public Class PlayerTests
     End Sub
 
     <Fact>
+    Public Sub PlayAfterClosingTheFilePlaysNothing()
+        Dim main As FrmDuoMain = Harness.OpenMainWindow()
+        Try
+            ChooseFile(main.OpenFileDialog1, Harness.MakeWav(Path.Combine(wavFolder, "two.wav"), 2))
+            main.SuljeTiedostoToolStripMenuItem.PerformClick()
+            main.btnPlay1.PerformClick()
+            Assert.Equal("No file", main.statuslabel1a.Text)
+            Assert.Equal("--", main.statuslabel1b.Text)
+        Finally
+            main.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub FTypedOnTheLeftVideoFastForwardsIt()
+        Dim main As FrmDuoMain = Harness.OpenMainWindow()
+        Try
+            ChooseFile(main.OpenFileDialog1, Harness.MakeWav(Path.Combine(wavFolder, "three.wav"), 3))
+            GetType(Control).GetMethod("OnKeyPress", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(main.VideoGrabber1, {New KeyPressEventArgs("F"c)})
+            Assert.Equal("Playing", main.statuslabel1b.Text)
+            ' At the normal speed the 3 s would take longer than this.
+            Harness.WaitFor(Function() main.statuslabel1b.Text = "Stopped", 2000)
+        Finally
+            main.Close()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub OpeningAMissingFileIsReported()
         Dim main As FrmDuoMain = Harness.OpenMainWindow()
         Try

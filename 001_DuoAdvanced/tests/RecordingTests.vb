@@ -43,8 +43,8 @@ Public Class RecordingTests
     Public Sub RecordingLeavesAFileInTheStorageFolderThatThePlayTabReopensWithItsLength()
         Dim main As FrmDuoMain = Harness.OpenMainWindow()
         Try
-            ChooseFile(main.OpenFileDialog2, Harness.MakeWav(Path.Combine(folder, "right.wav"), 30))
             main.Tabcontrol1.SelectedTab = main.tabCapture
+            ChooseFile(main.OpenFileDialog2, Harness.MakeWav(Path.Combine(folder, "right.wav"), 30))
             main.chkSyncRec.Checked = True
             main.btnCapture.PerformClick()
             Assert.Equal("Recording", main.statuslabel1b.Text)
@@ -55,12 +55,29 @@ Public Class RecordingTests
             Wait(1000)
             main.btnPauserec.PerformClick()
             Wait(1100)
+            ' The time recorded so far, pauses left out, shown from 1 s.
+            Assert.Equal("00:00:03", main.lblDuration1.Text)
             main.btnStoprec.PerformClick()
 
             Dim recording As String = Path.Combine(folder, "SignLab_000001.wav")
             Assert.True(File.Exists(recording))
             main.Tabcontrol1.SelectedTab = main.tabPlay
             Assert.Equal(recording, main.statuslabel1a.Text)
+            Assert.Equal("00:00:02", main.lblDuration1.Text)
+        Finally
+            main.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub RecordingStopsByItselfAfterTheRecordingTimerInterval()
+        Dim main As FrmDuoMain = Harness.OpenMainWindow()
+        Try
+            main.VideoGrabber1.RecordingTimerInterval = 2
+            main.Tabcontrol1.SelectedTab = main.tabCapture
+            main.btnCapture.PerformClick()
+            Harness.WaitFor(Function() main.statuslabel1b.Text = "Recording ready")
+            main.Tabcontrol1.SelectedTab = main.tabPlay
             Assert.Equal("00:00:02", main.lblDuration1.Text)
         Finally
             main.Close()

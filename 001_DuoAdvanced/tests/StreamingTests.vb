@@ -74,8 +74,24 @@ Public Class StreamingTests
                 Harness.WaitFor(Function() main.lblClientcount.Text.EndsWith(" 1"))
                 main.btnPlayTransmit.PerformClick()
                 Assert.InRange(ReadToEnd(client), 15900L, 16150L)
+                Harness.WaitFor(Function() main.lblDuration2.Text = "00:00:02")
             End Using
             main.btnStop2b.PerformClick()
+        Finally
+            main.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub PlayAfterAFailedOtherSourcePlaysNotTheFileBefore()
+        Dim main As FrmDuoMain = Harness.OpenMainWindow()
+        Try
+            ChooseFile(main.OpenFileDialog2, Harness.MakeWav(Path.Combine(wavFolder, "before.wav"), 2))
+            Harness.DialogsSeen.Clear()
+            ' Nothing listens on this port.
+            Harness.Answer(DialogResult.OK, Sub() main.MuuLähdeToolStripMenuItem.PerformClick(), "mms://127.0.0.1:10563")
+            Assert.Contains(Harness.DialogsSeen, Function(seen) seen.Contains("Cannot connect to mms://127.0.0.1:10563"))
+            Assert.Equal("Stopped", main.statuslabel2b.Text)
         Finally
             main.Close()
         End Try

@@ -39,6 +39,8 @@ Namespace VidGrab
         Private _recordingFile As String
         Private _recordingRuns As Boolean
         Private ReadOnly RecordingClock As New Diagnostics.Stopwatch
+        ' With RecordingTimer = Timer_Control, ends the recording after RecordingTimerInterval seconds of it.
+        Private WithEvents RecordingTimerClock As New Timer With {.Interval = 100}
 
         ''' <summary>
         ''' Starts a recording into StoragePath, named AutoFilePrefix and the first free counter of
@@ -83,6 +85,7 @@ Namespace VidGrab
             If _recordingFile Is Nothing OrElse RecordingClock.IsRunning Then Return False
             _recordingRuns = True
             RecordingClock.Start()
+            RecordingTimerClock.Enabled = RecordingTimer = TRecordingTimer.Timer_Control AndAlso RecordingTimerInterval > 0
             RaiseEvent OnRecordingStarted(Me, New TOnFileNotificationEventArgs)
             Return True
         End Function
@@ -96,11 +99,16 @@ Namespace VidGrab
             Dim file As String = _recordingFile
             _recordingFile = Nothing
             RecordingClock.Stop()
+            RecordingTimerClock.Stop()
             If Not _recordingRuns Then Exit Sub
             _recordingRuns = False
             WavFile.WriteSilence(file, RecordingClock.Elapsed.Ticks)
             Last_Recording_FileName = file
             RaiseEvent OnRecordingCompleted(Me, New TOnRecordingCompletedEventArgs)
+        End Sub
+
+        Private Sub RecordingTimerClock_Tick(sender As Object, e As EventArgs) Handles RecordingTimerClock.Tick
+            If RecordingClock.Elapsed.TotalSeconds >= RecordingTimerInterval Then StopRecording()
         End Sub
 
         ''' <summary>

@@ -48,6 +48,12 @@ Namespace VidGrab
         Private _listener As TcpListener
         Private ReadOnly _clients As New List(Of TcpClient)
         Private _sendPaused As Boolean
+        ' Whether the server serves a file, where in it serving began, its length (0: unknown) and
+        ' the serving clock, which stands still while sending is paused.
+        Private _servingFile As Boolean
+        Private _servedFrom As Long
+        Private _servedLength As Long
+        Private ReadOnly ServeClock As New Diagnostics.Stopwatch
         ' The network player's connection; Nothing when none is open.
         Private _receiver As TcpClient
         Private _bufferingPosted As Integer
@@ -104,6 +110,10 @@ Namespace VidGrab
                 _sendPaused = False
                 Dim source As String = If(VideoSource = TVideoSource.vsFileOrURL, If(VideoSource_FileOrURL, ""), "")
                 Dim startTime As Long = VideoSource_FileOrURL_StartTime
+                _servingFile = IO.File.Exists(source)
+                _servedFrom = startTime
+                _servedLength = If(_servingFile, MediaDuration(source), 0)
+                ServeClock.Restart()
                 Dim accepting As New Thread(Sub() AcceptClients(listener, source, startTime)) With {.IsBackground = True}
                 accepting.Start()
             End If
@@ -118,12 +128,14 @@ Namespace VidGrab
         Public Function PausePreview() As Boolean
             If _listener Is Nothing Then Return False
             _sendPaused = True
+            ServeClock.Stop()
             Return True
         End Function
 
         Public Function ResumePreview() As Boolean
             If _listener Is Nothing Then Return False
             _sendPaused = False
+            ServeClock.Start()
             Return True
         End Function
 
@@ -143,7 +155,15 @@ Namespace VidGrab
                 _clients.Clear()
             End SyncLock
             _sendPaused = False
+            _servingFile = False
+            ServeClock.Reset()
         End Sub
+
+        ' The position reached in the served file, up to its end.
+        Private Function ServedPosition() As Long
+            Dim position As Long = _servedFrom + ServeClock.Elapsed.Ticks
+            Return If(_servedLength > 0, Math.Min(position, _servedLength), position)
+        End Function
 
         Private Sub AcceptClients(listener As TcpListener, source As String, startTime As Long)
             Do
@@ -247,7 +267,6 @@ Namespace VidGrab
                 Dim reason As Exception = If(TypeOf ex Is AggregateException, ex.InnerException, ex)
                 Err.Raise(5, "VideoGrabber", "Cannot connect to " & PlayerFileName & ": " & reason.Message)
             End Try
-            ClosePlayer()
             _receiver = client
             PlayerDuration = 0
             PlayerOpened()

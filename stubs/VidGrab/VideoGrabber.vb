@@ -323,8 +323,18 @@ Namespace VidGrab
         Private _rangeStop As Long
         ' Fast forward and rewind: speed factor and direction on top of PlayerSpeedRatio.
         Private _seekFactor As Double = 1
+        Private _playerFileName As String = ""
 
-        Public Property PlayerFileName As String = ""
+        ' A player whose file name is cleared holds no file.
+        Public Property PlayerFileName As String
+            Get
+                Return _playerFileName
+            End Get
+            Set(value As String)
+                _playerFileName = value
+                If value = "" Then ClosePlayer()
+            End Set
+        End Property
         Public Property PlayerDuration As Long
         Public Property PlayerSpeedRatio As Double = 1.0
         Public Property Synchronized As Boolean
@@ -352,9 +362,12 @@ Namespace VidGrab
             End Get
         End Property
 
-        ' Seeking; a sync master moves its slaves by the same amount, keeping their offset.
+        ' Seeking; a sync master moves its slaves by the same amount, keeping their offset. While
+        ' recording it is the time recorded so far, while serving a file the position reached in it.
         Public Property PlayerTimePosition As Long
             Get
+                If _recordingFile IsNot Nothing Then Return RecordingClock.Elapsed.Ticks
+                If _servingFile Then Return ServedPosition()
                 Return _position
             End Get
             Set(value As Long)
@@ -380,6 +393,8 @@ Namespace VidGrab
 
         ''' <summary>Opens PlayerFileName; its length, picture and codecs come from the file itself.</summary>
         Public Function OpenPlayer() As Boolean
+            ' The file held so far is closed first: a player whose new file fails to open holds none.
+            ClosePlayer()
             Dim name As String = If(PlayerFileName, "")
             If name.StartsWith("mms://", StringComparison.OrdinalIgnoreCase) OrElse name.StartsWith("http://", StringComparison.OrdinalIgnoreCase) Then
                 OpenNetworkPlayer()
@@ -395,7 +410,6 @@ Namespace VidGrab
                 Err.Raise(5, "VideoGrabber", "Cannot open " & name & ": " & ex.Message)
                 Return False
             End Try
-            ClosePlayer()
             Using media
                 Dim props = media.Properties
                 PlayerDuration = props.Duration.Ticks
@@ -551,6 +565,15 @@ Namespace VidGrab
 
         Private Sub RaiseStateChanged(old As TPlayerState)
             RaiseEvent OnPlayerStateChanged(Me, New TOnPlayerStateChangedEventArgs With {.oldPlayerState = old, .newPlayerState = _state})
+        End Sub
+
+        ' A click on the video gives it the focus; a key typed while it has the focus raises OnKeyPress.
+        Private Sub VideoMouseDown(sender As Object, e As MouseEventArgs) Handles MyBase.MouseDown
+            Focus()
+        End Sub
+
+        Private Sub VideoKeyPress(sender As Object, e As KeyPressEventArgs) Handles MyBase.KeyPress
+            RaiseEvent OnKeyPress(Me, New TOnVideoKeyPressEventArgs With {.key = e.KeyChar})
         End Sub
 
         Friend Sub RaisePlayerEndOfStream()
