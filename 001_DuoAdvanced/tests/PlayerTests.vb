@@ -89,15 +89,28 @@ Public Class PlayerTests
         End Try
     End Sub
 
+    ' Sends a key to the control as the keyboard does: the key down, then the character it types.
+    Private Shared Sub Press(ByVal target As Control, ByVal key As Keys, ByVal typed As Char)
+        Dim wndProc As MethodInfo = GetType(Control).GetMethod("WndProc", BindingFlags.NonPublic Or BindingFlags.Instance)
+        wndProc.Invoke(target, {Message.Create(target.Handle, &H100, New IntPtr(key), IntPtr.Zero)})
+        wndProc.Invoke(target, {Message.Create(target.Handle, &H102, New IntPtr(AscW(typed)), IntPtr.Zero)})
+    End Sub
+
     <Fact>
-    Public Sub FTypedOnTheLeftVideoFastForwardsIt()
+    Public Sub KeysOnTheFocusedLeftVideoPlayPauseForwardAndRewind()
         Dim main As FrmDuoMain = Harness.OpenMainWindow()
         Try
             ChooseFile(main.OpenFileDialog1, Harness.MakeWav(Path.Combine(wavFolder, "three.wav"), 3))
-            GetType(Control).GetMethod("OnKeyPress", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(main.VideoGrabber1, {New KeyPressEventArgs("F"c)})
+            main.VideoGrabber1.Focus()
+            Press(main.VideoGrabber1, Keys.Space, " "c)
             Assert.Equal("Playing", main.statuslabel1b.Text)
+            Press(main.VideoGrabber1, Keys.Space, " "c)
+            Assert.Equal("Paused", main.statuslabel1b.Text)
+            Press(main.VideoGrabber1, Keys.F, "f"c)
             ' At the normal speed the 3 s would take longer than this.
             Harness.WaitFor(Function() main.statuslabel1b.Text = "Stopped", 2000)
+            Press(main.VideoGrabber1, Keys.R, "r"c)
+            Assert.Equal(VidGrab.TPlayerState.psReversing, main.VideoGrabber1.PlayerState)
         Finally
             main.Close()
         End Try

@@ -567,13 +567,14 @@ Namespace VidGrab
             RaiseEvent OnPlayerStateChanged(Me, New TOnPlayerStateChangedEventArgs With {.oldPlayerState = old, .newPlayerState = _state})
         End Sub
 
-        ' A click on the video gives it the focus; a key typed while it has the focus raises OnKeyPress.
+        ' A click on the video gives it the focus; a key that reaches it while it has the focus (one
+        ' the form's KeyPreview did not take) raises OnKeyPress with the key's code: F, R, S, space.
         Private Sub VideoMouseDown(sender As Object, e As MouseEventArgs) Handles MyBase.MouseDown
             Focus()
         End Sub
 
-        Private Sub VideoKeyPress(sender As Object, e As KeyPressEventArgs) Handles MyBase.KeyPress
-            RaiseEvent OnKeyPress(Me, New TOnVideoKeyPressEventArgs With {.key = e.KeyChar})
+        Private Sub VideoKeyDown(sender As Object, e As KeyEventArgs) Handles MyBase.KeyDown
+            RaiseEvent OnKeyPress(Me, New TOnVideoKeyPressEventArgs With {.key = ChrW(e.KeyCode)})
         End Sub
 
         Friend Sub RaisePlayerEndOfStream()
