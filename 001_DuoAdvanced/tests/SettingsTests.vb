@@ -97,6 +97,25 @@ Public Class SettingsTests
     End Sub
 
     <Fact>
+    Public Sub ADamagedDefaultsFileAtStartIsOfferedForDeletingAndTheWindowOpens()
+        Dim store = CType(GetType(My.MySettings).GetField("isoStore", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(My.Settings), IsolatedStorageFile)
+        Using damaged As New IsolatedStorageFileStream("pridelio_signlab_settings.xml", FileMode.Create, store)
+            damaged.Write(Text.Encoding.UTF8.GetBytes("<Settings><Vid"), 0, 14)
+        End Using
+        My.Settings.UserModifiedSettings = False
+        Harness.DialogsSeen.Clear()
+        Dim main As FrmDuoMain = Harness.OpenMainWindow(answer:=DialogResult.Yes)
+        Try
+            Assert.True(main.Visible)
+            Assert.Contains(Harness.DialogsSeen, Function(seen) seen.Contains("Settings file corrupt!"))
+            Assert.False(store.FileExists("pridelio_signlab_settings.xml"))
+        Finally
+            main.Close()
+            If store.FileExists("pridelio_signlab_settings.xml") Then store.DeleteFile("pridelio_signlab_settings.xml")
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub LoadingDefaultsBringsTheSavedDeviceFolderAndTimerBack()
         Dim main As FrmDuoMain = OpenUnlocked()
         Dim folder As String = Path.Combine(Path.GetTempPath(), "SettingsTests")

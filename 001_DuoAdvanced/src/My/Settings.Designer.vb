@@ -414,8 +414,9 @@ Namespace My
         ''' Should not happen, unless the settings file has been manually edited or corrupted
         ''' </summary>
         Private Sub settingsFileCorrupt()
-            Dim location As String = isoStore.GetType.GetField("m_RootDir", _
-                System.Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic) _
+            ' .NET keeps the store's folder in m_RootDir, Mono in directory.
+            Dim flags As Reflection.BindingFlags = System.Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic
+            Dim location As String = If(isoStore.GetType.GetField("m_RootDir", flags), isoStore.GetType.GetField("directory", flags)) _
                 .GetValue(isoStore).ToString
             If MessageBox.Show(loc.Text(StringEnum.TextId.settingsFileCorrupt, "Settings file corrupt! Do you want to delete and rewrite it?"),
                                loc.Text(StringEnum.TextId.settingsReadingError, "Problem reading settings file"),
