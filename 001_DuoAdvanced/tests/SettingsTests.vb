@@ -57,6 +57,12 @@ Public Class SettingsTests
         Return main
     End Function
 
+    ' The machine's store of default settings, and the file in it, which My.Settings keep to themselves.
+    Private Const DefaultsFile As String = "pridelio_signlab_settings.xml"
+    Private Shared Function DefaultsStore() As IsolatedStorageFile
+        Return CType(GetType(My.MySettings).GetField("isoStore", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(My.Settings), IsolatedStorageFile)
+    End Function
+
     ' The recording type list, which the dialog keeps to itself.
     Private Shared Function RecordingType(ByVal dialog As DuoSettings) As ComboBox
         Return CType(dialog.Controls.Find("ComboRectype", True)(0), ComboBox)
@@ -98,8 +104,8 @@ Public Class SettingsTests
 
     <Fact>
     Public Sub ADamagedDefaultsFileAtStartIsOfferedForDeletingAndTheWindowOpens()
-        Dim store = CType(GetType(My.MySettings).GetField("isoStore", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(My.Settings), IsolatedStorageFile)
-        Using damaged As New IsolatedStorageFileStream("pridelio_signlab_settings.xml", FileMode.Create, store)
+        Dim store As IsolatedStorageFile = DefaultsStore()
+        Using damaged As New IsolatedStorageFileStream(DefaultsFile, FileMode.Create, store)
             damaged.Write(Text.Encoding.UTF8.GetBytes("<Settings><Vid"), 0, 14)
         End Using
         My.Settings.UserModifiedSettings = False
@@ -108,10 +114,10 @@ Public Class SettingsTests
         Try
             Assert.True(main.Visible)
             Assert.Contains(Harness.DialogsSeen, Function(seen) seen.Contains("Settings file corrupt!"))
-            Assert.False(store.FileExists("pridelio_signlab_settings.xml"))
+            Assert.False(store.FileExists(DefaultsFile))
         Finally
             main.Close()
-            If store.FileExists("pridelio_signlab_settings.xml") Then store.DeleteFile("pridelio_signlab_settings.xml")
+            If store.FileExists(DefaultsFile) Then store.DeleteFile(DefaultsFile)
         End Try
     End Sub
 
@@ -145,7 +151,7 @@ Public Class SettingsTests
         Finally
             main.Close()
             ' The defaults are for all users of the machine: they go again.
-            Dim store = CType(GetType(My.MySettings).GetField("isoStore", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(My.Settings), IsolatedStorageFile)
+            Dim store As IsolatedStorageFile = DefaultsStore()
             For Each name As String In store.GetFileNames("*")
                 store.DeleteFile(name)
             Next
