@@ -224,10 +224,11 @@ Partial Public Class FrmDuoMain
         Me.panel6.Region = System.Drawing.Region.FromHrgn(myBitmapRgn2)
         DeleteObject(myBitmapRgn2)
 
-        Dim myBrush = New SolidBrush(Color.Black)
-        ' Black painted over the extended frame area is drawn by DWM as the frame, giving the
-        ' custom title band.
-        e.Graphics.FillRectangle(myBrush, 0, 0, Me.ClientSize.Width, Me.myMargins.cyTopHeight)
+        Using myBrush = New SolidBrush(Color.Black)
+            ' Black painted over the extended frame area is drawn by DWM as the frame, giving the
+            ' custom title band.
+            e.Graphics.FillRectangle(myBrush, 0, 0, Me.ClientSize.Width, Me.myMargins.cyTopHeight)
+        End Using
 
     End Sub
 
@@ -378,6 +379,8 @@ Err:
         ' within 0..scale1 or the assignment throws.
         scale1 = Int(v1duration)
         TrackBar1.SetRange(0, scale1)
+        ' As on Windows, a position past the new end moves to it; Mono's SetRange leaves it there.
+        TrackBar1.Value = Math.Min(TrackBar1.Value, scale1)
 
 
         ' A video codec of "n/a" marks an audio-only file. Remove-audio and remove-video are

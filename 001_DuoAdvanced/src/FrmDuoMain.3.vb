@@ -85,8 +85,8 @@ Partial Public Class FrmDuoMain
 
     Private Sub chkScreencapture_CheckedChanged(sender As Object, e As EventArgs) Handles chkScreencapture.CheckedChanged
         If chkScreencapture.Checked = True Then
-            ' Unchecking window capture runs its Else branch first, which switches back to the
-            ' capture device and restarts the preview. The lines below then replace that source.
+            ' Unchecking window capture leaves the source to the lines below, as screen capture is
+            ' already checked.
             If chkWindowcapture.Checked = True Then chkWindowcapture.Checked = False
             ' The preview is stopped before the source and size change and started again
             ' afterwards.
@@ -138,7 +138,7 @@ Partial Public Class FrmDuoMain
                                                VideoGrabber1.AudioDeviceName)
             Else : chkWindowcapture.Checked = False
             End If
-        Else
+        ElseIf chkScreencapture.Checked = False Then
             VideoGrabber1.StopPreview()
             VideoGrabber1.VideoSource = TVideoSource.vs_VideoCaptureDevice
             VideoGrabber1.RecordingSize = TRecordingSize.rsVideoSize
@@ -234,7 +234,7 @@ Partial Public Class FrmDuoMain
         lblAlkuaika.ForeColor = Color.Gray
         'estetään leikesliukujen tiputus päällekkäin, minimietäisyys 5 sekunttia
         If TrackBar3.Value + 5 >= TrackBar4.Value Then _
-            TrackBar3.Value = TrackBar4.Value - 5
+            TrackBar3.Value = Math.Max(TrackBar4.Value - 5, TrackBar3.Minimum)
         ' The start thumb is clamped before the seek, so the player jumps to the clamped time.
         ' With the end at 60 s, dragging the start to 58 s moves it to 55 s. Setting Value here
         ' raises ValueChanged, which updates the start label.
@@ -245,7 +245,7 @@ Partial Public Class FrmDuoMain
         lblLoppuaika.ForeColor = Color.Gray
         'estetään leikesliukujen tiputus päällekkäin, minimietäisyys 5 sekunttia
         If TrackBar4.Value - 5 <= TrackBar3.Value Then _
-            TrackBar4.Value = TrackBar3.Value + 5
+            TrackBar4.Value = Math.Min(TrackBar3.Value + 5, TrackBar4.Maximum)
         ' The end thumb is clamped to at least 5 s after the start before the player seeks to it.
         ' With the start at 20 s, dragging the end to 22 s moves it to 25 s.
         VideoGrabber1.PlayerTimePosition = Math.Round(TrackBar4.Value * multiplier)
@@ -328,6 +328,7 @@ Partial Public Class FrmDuoMain
             VideoGrabber1.CompressionMode = TCompressionMode.cm_CompressOnTheFly
             ' Image.FromFile resolves the name against the current working directory and throws if
             ' the file is not there.
+            pictAudio1.Image?.Dispose()
             pictAudio1.Image = Image.FromFile("sanakowave300mic.jpg")
             pictAudio1.Visible = True
             VideoGrabber1.AudioRecording = True
@@ -350,6 +351,7 @@ Partial Public Class FrmDuoMain
                 VideoGrabber1.CompressionMode = TCompressionMode.cm_CompressOnTheFly
             End If
             recaudio = False
+            pictAudio1.Image?.Dispose()
             pictAudio1.Image = Image.FromFile("sanakowave300spkr.jpg")
             pictAudio1.Visible = False
             chkScreencapture.Enabled = True

@@ -715,8 +715,9 @@ Virhe:
     End Sub
 
     Private Sub Panel1_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles Panel1.Paint
-        Dim myBrush As New SolidBrush(Color.Black)
-        e.Graphics.FillRectangle(myBrush, 0, 0, Panel1.Width, Panel1.Height)
+        Using myBrush As New SolidBrush(Color.Black)
+            e.Graphics.FillRectangle(myBrush, 0, 0, Panel1.Width, Panel1.Height)
+        End Using
     End Sub
 
 
@@ -730,21 +731,20 @@ Virhe:
     End Sub
     Private Sub Label1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Label1.Click
         TrackBar3.Value = TrackBar1.Value
-        ' This keeps the start marker at least 5 seconds before the end marker. TrackBar.Value
-        ' must stay inside Minimum..Maximum, so the end marker has to sit at least 5 above the
-        ' start bar's minimum.
+        ' This keeps the start marker at least 5 seconds before the end marker, but never below
+        ' the start bar's minimum: TrackBar.Value must stay inside Minimum..Maximum.
         If TrackBar3.Value + 5 >= TrackBar4.Value Then
-            TrackBar3.Value = TrackBar4.Value - 5
+            TrackBar3.Value = Math.Max(TrackBar4.Value - 5, TrackBar3.Minimum)
         End If
         lblAlkuaika.ForeColor = Color.Gray
     End Sub
 
     Private Sub Label2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Label2.Click
         TrackBar4.Value = TrackBar1.Value
-        ' This is the mirror rule: the end stays at least 5 seconds after the start and must not
-        ' go past the end bar's maximum.
+        ' This is the mirror rule: the end stays at least 5 seconds after the start, but never past
+        ' the end bar's maximum.
         If TrackBar4.Value - 5 <= TrackBar3.Value Then
-            TrackBar4.Value = TrackBar3.Value + 5
+            TrackBar4.Value = Math.Min(TrackBar3.Value + 5, TrackBar4.Maximum)
         End If
         lblLoppuaika.ForeColor = Color.Gray
     End Sub

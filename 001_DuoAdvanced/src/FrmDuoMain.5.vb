@@ -19,6 +19,7 @@ Partial Public Class FrmDuoMain
         On Error GoTo virhe
 
         Dim myStream As Stream = OpenFileDialog2.OpenFile()
+        myStream.Close()
         filepath2 = Path.GetDirectoryName(OpenFileDialog2.FileName.ToString)
         VideoGrabber2.ClosePlayer()
         'check which tab is open and act accordingly
@@ -137,6 +138,7 @@ virhe:
         If Tabcontrol1.SelectedTab Is tabPlay Then 'Play Tab
             '-------------------------------------------------------------------------
             'player view
+            pictAudio1.Image?.Dispose()
             pictAudio1.Image = Image.FromFile("sanakowave300spkr.jpg")
             pictAudio1.Visible = False
 
@@ -369,8 +371,8 @@ virhe:
     End Sub
 
     ''' <summary>
-    ''' Selecting fires before the switch, so SelectedTab is still the tab being left, and e.Cancel
-    ''' keeps it selected.
+    ''' Selecting fires once the new tab is selected, so SelectedTab is the tab being chosen, and
+    ''' e.Cancel goes back to the tab being left.
     ''' </summary>
     Private Sub Tabcontrol1_Selecting(sender As Object, e As System.Windows.Forms.TabControlCancelEventArgs) Handles Tabcontrol1.Selecting
         'When choosing another tab when transmission is on.

@@ -9,9 +9,7 @@ Class Localization
     ' Constructor, use resource file and its filename to get culture id
     ' If does not exist, use current UI culture
     Public Sub New()
-        ' With no file this takes CurrentCulture, while the file constructor falls back to
-        ' CurrentUICulture.
-        CultureID = CultureInfo.CurrentCulture.Name
+        CultureID = CultureInfo.CurrentUICulture.Name
     End Sub
 
     ''' <summary>
@@ -23,8 +21,8 @@ Class Localization
         If String.IsNullOrEmpty(resxFileName) Then
             Exit Sub
         End If
-        ' A name without a dot throws after Texts is loaded, which leaves texts usable but
-        ' CultureID Nothing.
+        ' A name without a dot throws after Texts is loaded, which leaves texts usable and
+        ' CultureID the current UI culture.
         Try
             ' Try to read resource file
             Texts = New Resources.ResXResourceSet(resxFileName)
@@ -37,7 +35,8 @@ Class Localization
                 CultureID = CultureInfo.CurrentUICulture.Name
             End If
         Catch
-            ' Ignore errors
+            ' As with an unknown culture, the current UI culture is taken.
+            CultureID = CultureInfo.CurrentUICulture.Name
         End Try
     End Sub
     ' Check that given string is proper culture id

@@ -85,6 +85,21 @@ Public Class RecordingTests
     End Sub
 
     <Fact>
+    Public Sub CancellingTheWindowChoiceLeavesScreenCaptureOn()
+        Dim main As FrmDuoMain = Harness.OpenMainWindow()
+        Try
+            main.Tabcontrol1.SelectedTab = main.tabCapture
+            main.chkScreencapture.Checked = True
+            Harness.Answer(DialogResult.Cancel, Sub() main.chkWindowcapture.Checked = True)
+            Assert.False(main.chkWindowcapture.Checked)
+            Assert.True(main.chkScreencapture.Checked)
+            Assert.Equal(VidGrab.TVideoSource.vs_ScreenRecording, main.VideoGrabber1.VideoSource)
+        Finally
+            main.Close()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub TrimmingSavesTheRangeButNeverOverTheSource()
         Dim main As FrmDuoMain = Harness.OpenMainWindow()
         Try
@@ -123,6 +138,14 @@ Public Class RecordingTests
             Assert.Equal(10, main.TrackBar3.Value)
             Drag(main.TrackBar4, 12)
             Assert.Equal(15, main.TrackBar4.Value)
+            ' A file shorter than the gap: the markers' labels keep both bars on the file,
+            ' wherever the last file was played to.
+            OpenForTrimming(main, 3)
+            For Each marker As Label In {main.Label1, main.Label2}
+                GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(marker, {EventArgs.Empty})
+            Next
+            Assert.Equal(0, main.TrackBar3.Value)
+            Assert.Equal(3, main.TrackBar4.Value)
         Finally
             main.Close()
         End Try

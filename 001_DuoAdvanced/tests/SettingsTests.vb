@@ -122,6 +122,28 @@ Public Class SettingsTests
     End Sub
 
     <Fact>
+    Public Sub ADefaultsFileThatAnotherHoldsIsReportedAtStartAndOnSaving()
+        Dim store As IsolatedStorageFile = DefaultsStore()
+        Using saved As New IsolatedStorageFileStream(DefaultsFile, FileMode.Create, store)
+            saved.Write(Text.Encoding.UTF8.GetBytes("<Settings />"), 0, 12)
+        End Using
+        My.Settings.UserModifiedSettings = False
+        Harness.DialogsSeen.Clear()
+        Dim main As FrmDuoMain = Nothing
+        Try
+            Using held As New IsolatedStorageFileStream(DefaultsFile, FileMode.Open, FileAccess.Read, FileShare.None, store)
+                main = Harness.OpenMainWindow(answer:=DialogResult.No)
+                Assert.True(main.Visible)
+                Harness.Answer(DialogResult.No, Sub() Assert.False(My.Settings.copyUserSettingsToMachineSettings()))
+            End Using
+            Assert.Equal(2, Harness.DialogsSeen.Where(Function(seen) seen.Contains("Settings file corrupt!")).Count())
+        Finally
+            If main IsNot Nothing Then main.Close()
+            store.DeleteFile(DefaultsFile)
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub LoadingDefaultsBringsTheSavedDeviceFolderAndTimerBack()
         Dim main As FrmDuoMain = OpenUnlocked()
         Dim folder As String = Path.Combine(Path.GetTempPath(), "SettingsTests")

@@ -328,7 +328,7 @@ Namespace My
                 xmlMachineSettings = XElement.Load(iso_file)
                 iso_file.Close()
             Catch ex As Exception
-                iso_file.Close()
+                iso_file?.Close()
                 settingsFileCorrupt()
                 Return False
             End Try
@@ -373,9 +373,9 @@ Namespace My
 
                 iso_file.Close()
             Catch ex As Exception
-                writer.Flush()
-                writer.Close()
-                iso_file.Close()
+                writer?.Flush()
+                writer?.Close()
+                iso_file?.Close()
                 settingsFileCorrupt()
                 Return False
             End Try
