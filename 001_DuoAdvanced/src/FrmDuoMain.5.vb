@@ -90,6 +90,7 @@ virhe:
         VideoGrabber1.Reencoding_NewVideoClip = newpath
         ' chkPoistavideo wins over chkPoistaaanet when both are checked.
         If chkPoistavideo.Checked Then
+            VideoGrabber1.Reencoding_Method = VidGrab.TRecordingMethod.rm_AVI
             VideoGrabber1.Reencoding_IncludeVideoStream = False
             VideoGrabber1.Reencoding_IncludeAudioStream = True
             VideoGrabber1.Reencoding_UseAudioCompressor = True

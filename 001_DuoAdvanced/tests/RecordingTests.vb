@@ -118,6 +118,7 @@ Public Class RecordingTests
             Assert.False(main.btnTallenna.Enabled)
             ' A WAV has no video, so remove video was ticked: the video stream is left out.
             Assert.False(main.VideoGrabber1.Reencoding_IncludeVideoStream)
+            Assert.Equal(VidGrab.TRecordingMethod.rm_AVI, main.VideoGrabber1.Reencoding_Method)
             Assert.True(main.VideoGrabber1.Reencoding_IncludeAudioStream)
             ChooseFile(main.OpenFileDialog1, trimmed)
             Assert.Equal("00:00:10", main.lblDuration1.Text)
