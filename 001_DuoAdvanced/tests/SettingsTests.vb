@@ -63,6 +63,18 @@ Public Class SettingsTests
         Return CType(GetType(My.MySettings).GetField("isoStore", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(My.Settings), IsolatedStorageFile)
     End Function
 
+    ' Leaves content as the defaults file, for the next start to load; the store it is in.
+    Private Shared Function WriteDefaults(ByVal content As String) As IsolatedStorageFile
+        Dim store As IsolatedStorageFile = DefaultsStore()
+        Using file As New IsolatedStorageFileStream(DefaultsFile, FileMode.Create, store)
+            Dim bytes As Byte() = Text.Encoding.UTF8.GetBytes(content)
+            file.Write(bytes, 0, bytes.Length)
+        End Using
+        My.Settings.UserModifiedSettings = False
+        Harness.DialogsSeen.Clear()
+        Return store
+    End Function
+
     ' The recording type list, which the dialog keeps to itself.
     Private Shared Function RecordingType(ByVal dialog As DuoSettings) As ComboBox
         Return CType(dialog.Controls.Find("ComboRectype", True)(0), ComboBox)
@@ -104,12 +116,7 @@ Public Class SettingsTests
 
     <Fact>
     Public Sub ADamagedDefaultsFileAtStartIsOfferedForDeletingAndTheWindowOpens()
-        Dim store As IsolatedStorageFile = DefaultsStore()
-        Using damaged As New IsolatedStorageFileStream(DefaultsFile, FileMode.Create, store)
-            damaged.Write(Text.Encoding.UTF8.GetBytes("<Settings><Vid"), 0, 14)
-        End Using
-        My.Settings.UserModifiedSettings = False
-        Harness.DialogsSeen.Clear()
+        Dim store As IsolatedStorageFile = WriteDefaults("<Settings><Vid")
         Dim main As FrmDuoMain = Harness.OpenMainWindow(answer:=DialogResult.Yes)
         Try
             Assert.True(main.Visible)
@@ -123,12 +130,7 @@ Public Class SettingsTests
 
     <Fact>
     Public Sub ADefaultsFileThatAnotherHoldsIsReportedAtStartAndOnSaving()
-        Dim store As IsolatedStorageFile = DefaultsStore()
-        Using saved As New IsolatedStorageFileStream(DefaultsFile, FileMode.Create, store)
-            saved.Write(Text.Encoding.UTF8.GetBytes("<Settings />"), 0, 12)
-        End Using
-        My.Settings.UserModifiedSettings = False
-        Harness.DialogsSeen.Clear()
+        Dim store As IsolatedStorageFile = WriteDefaults("<Settings />")
         Dim main As FrmDuoMain = Nothing
         Try
             Using held As New IsolatedStorageFileStream(DefaultsFile, FileMode.Open, FileAccess.Read, FileShare.None, store)
