@@ -20,10 +20,10 @@ namespace Pridelio.ActivationTool
         /// </summary>
         private Point _start_point = new Point(0, 0);
 
-        public CustomMessageBox(string mess)
+        public CustomMessageBox(string message)
         {
             InitializeComponent();
-            label1.Text = mess;
+            label1.Text = message;
             // A message taller than the label, once wrapped to its width, grows the box downwards.
             int extra = Math.Max(0, label1.GetPreferredSize(new Size(label1.Width, 0)).Height - label1.Height);
             label1.Height += extra;

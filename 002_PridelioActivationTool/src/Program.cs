@@ -22,15 +22,15 @@ namespace Pridelio.ActivationTool
             Initialize();
 
             string culture;
-            CultureInfo currentCulture;
+            CultureInfo fallbackCulture;
             string productGuid;
 
-            if (!LoadSettings(out culture, out currentCulture, out productGuid))
+            if (!LoadSettings(out culture, out fallbackCulture, out productGuid))
             {
                 return;
             }
 
-            SelectCulture(culture, currentCulture);
+            SelectCulture(culture, fallbackCulture);
 
             // The product GUID is required; it also names the single-instance mutex.
             if (string.IsNullOrEmpty(productGuid))
@@ -39,12 +39,12 @@ namespace Pridelio.ActivationTool
                 return;
             }
 
-            bool result;
+            bool createdNew;
             // The mutex name holds the product GUID, so each product allows one instance while
             // different products can run side by side.
-            var m = new Mutex(true, "TapiActTool" + productGuid, out result);
+            var mutex = new Mutex(true, "TapiActTool" + productGuid, out createdNew);
 
-            if (result == false)
+            if (createdNew == false)
             {
                 LoggerHelper.LogError("Multiple instance is not allowed!");
                 return;
@@ -58,7 +58,7 @@ namespace Pridelio.ActivationTool
 
             // Keeps the mutex reachable until the form closes; without it the GC could collect it
             // early and allow a second instance.
-            GC.KeepAlive(m);
+            GC.KeepAlive(mutex);
         }
 
         private static void Initialize()
@@ -67,12 +67,12 @@ namespace Pridelio.ActivationTool
             LoggerHelper.Initialize(LogManager.GetLogger(typeof(Program)));
         }
 
-        private static bool LoadSettings(out string culture, out CultureInfo currentCulture, out string productGuid)
+        private static bool LoadSettings(out string culture, out CultureInfo fallbackCulture, out string productGuid)
         {
             productGuid = string.Empty;
             // en-US is the fallback culture when the configured name cannot be used.
             culture = "en-US";
-            currentCulture = new CultureInfo(culture);
+            fallbackCulture = new CultureInfo(culture);
 
             try
             {
