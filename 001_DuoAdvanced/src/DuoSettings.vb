@@ -232,7 +232,7 @@ TESTERR:
 
     End Sub
 
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnFolderdialog.Click
+    Private Sub btnFolderdialog_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnFolderdialog.Click
         Dim result As DialogResult = FolderBrowserDialog1.ShowDialog()
 
         If result = DialogResult.OK Then
@@ -710,7 +710,7 @@ TESTERR:
         MessageBox.Show(loc.Text(StringEnum.TextId.settingsDefaultLoaded, "Default settings loaded."), loc.Text(StringEnum.TextId.settingsDefaultSettings, "Default settings"), MessageBoxButtons.OK, MessageBoxIcon.Information)
     End Sub
 
-    Public Sub loadDefaultSEttings()
+    Public Sub loadDefaultSettings()
         ' Load factory settings
         My.Settings.copyMachineSettingsToUserSettings()
 

@@ -4,7 +4,7 @@
 Public Class FormWindowSelect
     Public SelectedWindowName As String
 
-    Private Sub DuoWindowSelect_Load(sender As System.Object, e As System.EventArgs) Handles Me.Load
+    Private Sub FormWindowSelect_Load(sender As System.Object, e As System.EventArgs) Handles Me.Load
         Localize()
         ' The list is sorted, so index 0 is the alphabetically first name.
         If ComboWindowlist.Items.Count > 0 Then

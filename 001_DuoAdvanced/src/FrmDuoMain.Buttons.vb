@@ -389,7 +389,7 @@ Virhe:
 
     End Sub
 
-    Private Sub Button3_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnStop2b.Click
+    Private Sub btnStop2b_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnStop2b.Click
         VideoGrabber2.StopPreview()
         VideoGrabber2.NetworkStreaming = VidGrab.TNetworkStreaming.nsIdle
         statuslabel2b.Text = StringEnum.loc.Text(StringEnum.TextId.staStopped, "Stopped")
@@ -665,7 +665,7 @@ Virhe:
         VideoGrabber1.StopPlayer()
     End Sub
 
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnResTrim.Click
+    Private Sub btnResTrim_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnResTrim.Click
         ' The player reopens with zero start and stop positions. The markers turn grey and saving
         ' stays disabled until a start is set again.
         VideoGrabber1.OpenPlayerAtTimePositions(0, 0, True, True)

@@ -301,7 +301,7 @@ Partial Public Class FrmDuoMain
     ''' This runs on both check and uncheck. Only selecting A/V turns audio recording on and
     ''' re-applies the slider level, using the same 6553.5 scale.
     ''' </summary>
-    Private Sub RadioButton3_CheckedChanged(sender As Object, e As EventArgs) Handles rbtnAV.CheckedChanged
+    Private Sub rbtnAV_CheckedChanged(sender As Object, e As EventArgs) Handles rbtnAV.CheckedChanged
         If rbtnAV.Checked Then
             VideoGrabber1.AudioRecording = True
             trkVol1a.Enabled = True
@@ -443,13 +443,13 @@ Partial Public Class FrmDuoMain
         AlkuperäinenToolStripMenuItem.Checked = False
     End Sub
 
-    Private Sub ToolStripMenuItem2_Click(sender As Object, e As EventArgs) Handles SkaalattuToolStripMenuItem2.Click
+    Private Sub SkaalattuToolStripMenuItem2_Click(sender As Object, e As EventArgs) Handles SkaalattuToolStripMenuItem2.Click
         VideoGrabber2.Display_AspectRatio = TAspectRatio.ar_Box
         AlkupToolStripMenuItem3.Checked = False
         VenytettyToolStripMenuItem4.Checked = False
     End Sub
 
-    Private Sub SkaalattuToolStripMenuItem3_Click(sender As Object, e As EventArgs) Handles AlkupToolStripMenuItem3.Click
+    Private Sub AlkupToolStripMenuItem3_Click(sender As Object, e As EventArgs) Handles AlkupToolStripMenuItem3.Click
         VideoGrabber2.Display_AspectRatio = TAspectRatio.ar_NoResize
         SkaalattuToolStripMenuItem2.Checked = False
         VenytettyToolStripMenuItem4.Checked = False
@@ -554,8 +554,8 @@ ErrorHandler:  '<-- this label defines where the control goes on error
 
     Private Sub KaappauslaitteetToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles KaappauslaitteetToolStripMenuItem.Click
         VideoGrabber1.StopPreview()
-        Dim Settings As New SelectDevice(Me)
-        Settings.ShowDialog(Me)
+        Dim Devices As New SelectDevice(Me)
+        Devices.ShowDialog(Me)
     End Sub
 
     Private Sub AvaaTiedosto1ToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles AvaaTiedosto1ToolStripMenuItem.Click

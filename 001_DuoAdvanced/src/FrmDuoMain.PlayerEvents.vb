@@ -38,8 +38,8 @@ Partial Public Class FrmDuoMain
     Dim startStreamFrom As Long = 0
     'Sync
     Dim filename As String
-    Private arg1 As String = ""
-    Private arg2 As String = ""
+    Private associatedFile As String = ""
+    Private settingsArgument As String = ""
     'Move window
     Dim myMargins As New MARGINS
 
@@ -55,13 +55,13 @@ Partial Public Class FrmDuoMain
         Public cyBottomHeight As Integer   ' height of bottom border that retains its size
     End Structure
 
-    Public Sub New(ByVal arg1 As String, ByVal arg2 As String)
+    Public Sub New(ByVal associatedFile As String, ByVal settingsArgument As String)
         ' Apply settings in case none have been applied yet
         If Not My.Settings.UserModifiedSettings Then
             ' Defaults are applied before InitializeComponent, so the controls are created with
             ' them in place.
             Dim SetRetriever As New DuoSettings(Me)
-            SetRetriever.loadDefaultSEttings()
+            SetRetriever.loadDefaultSettings()
         End If
 
         InitializeComponent()
@@ -81,8 +81,8 @@ Partial Public Class FrmDuoMain
 
         ' The parameters shadow the fields of the same name; without Me. they would assign to
         ' themselves.
-        Me.arg1 = arg1
-        Me.arg2 = arg2
+        Me.associatedFile = associatedFile
+        Me.settingsArgument = settingsArgument
     End Sub
 
 #Region "Frame and disposing"
@@ -187,20 +187,20 @@ Partial Public Class FrmDuoMain
         End If
     End Sub
 
-    Private Sub Form1_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Shown
+    Private Sub FrmDuoMain_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Shown
 
         mute1 = False
         mute2 = False
-        ' Shown fires only the first time the window shows, so arg1 is opened once. A nonzero
-        ' length counts as True.
-        If arg1.Length() Then
-            videoGrabber1_OpenAssociatedFile(arg1)
+        ' Shown fires only the first time the window shows, so associatedFile is opened once. A
+        ' nonzero length counts as True.
+        If associatedFile.Length() Then
+            videoGrabber1_OpenAssociatedFile(associatedFile)
         End If
     End Sub
 
     Private Sub FrmDuoMain_Disposed(sender As Object, e As System.EventArgs) Handles MyBase.Disposed
     End Sub
-    Private Sub Form1_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
+    Private Sub FrmDuoMain_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
         VideoGrabber1.Cancel()
         VideoGrabber2.Cancel()
 

@@ -74,16 +74,16 @@ Module Program
         spl.setInfoFields(Application.ProductName, Application.ProductVersion + IIf(String.IsNullOrEmpty(licInfo.edition), "", "  " + licInfo.edition), Nothing, Nothing, licInfo.user, sExpires)
         Application.Run(spl)
 
-        Dim deviceargument As String = ""
-        Dim settings As String = ""
-        ' With two or more arguments only the second is used, as settings, and the device argument
+        Dim associatedFile As String = ""
+        Dim settingsArgument As String = ""
+        ' With two or more arguments only the second is used, as settings, and the associated file
         ' stays empty.
         If args.Length = 1 Then
-            deviceargument = args(0)
+            associatedFile = args(0)
         ElseIf args.Length > 1 Then
-            settings = args(1)
+            settingsArgument = args(1)
         End If
-        Application.Run(New FrmDuoMain(deviceargument, settings))
+        Application.Run(New FrmDuoMain(associatedFile, settingsArgument))
     End Sub
 
 End Module

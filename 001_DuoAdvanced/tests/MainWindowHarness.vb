@@ -16,13 +16,13 @@ Friend Module Harness
     ''' </summary>
     Friend DialogsSeen As New List(Of String)
 
-    Function OpenMainWindow(Optional ByVal arg1 As String = "", Optional ByVal arg2 As String = "", Optional ByVal answer As DialogResult = DialogResult.OK) As FrmDuoMain
+    Function OpenMainWindow(Optional ByVal associatedFile As String = "", Optional ByVal settingsArgument As String = "", Optional ByVal answer As DialogResult = DialogResult.OK) As FrmDuoMain
         Directory.SetCurrentDirectory(ProgramFolder)
         loc = New Localization(Path.Combine(ProgramFolder, "SignLab.resx"))
         Dim form As FrmDuoMain = Nothing
         ' On a first start there are no saved default settings, and the window says so.
         Harness.Answer(answer, Sub()
-                                    form = New FrmDuoMain(arg1, arg2)
+                                    form = New FrmDuoMain(associatedFile, settingsArgument)
                                     form.Show()
                                     Application.DoEvents()
                                 End Sub)

@@ -344,10 +344,10 @@ Namespace My
                 End If
                 setMachineSetting(Setting.Name, Me(Setting.Name).ToString())
             Next
-            Return storeSettingsToIsolatedStorate()
+            Return storeSettingsToIsolatedStorage()
         End Function
 
-        Private Function storeSettingsToIsolatedStorate() As Boolean
+        Private Function storeSettingsToIsolatedStorage() As Boolean
 
             If IsNothing(xmlMachineSettings) Then
                 MessageBox.Show(loc.Text(StringEnum.TextId.settingsErrorSaving, "Error saving settings."),
