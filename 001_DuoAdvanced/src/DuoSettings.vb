@@ -258,7 +258,7 @@ TESTERR:
     End Sub
 
     Private Sub btnSteamcfg_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSteamcfg.Click
-        Dim result As DialogResult = mainFormRef.VideoGrabber1.ShowDialog(VidGrab.TDialog.MpegSettings)
+        mainFormRef.VideoGrabber1.ShowDialog(VidGrab.TDialog.MpegSettings)
         btnRefresh.PerformClick()
 
     End Sub

@@ -626,7 +626,7 @@ Virhe:
         lblKestoaika.Text = Format(DateTime.FromOADate((trimstop - trimstart) / 86400), "HH:mm:ss")
         ' Seconds from the track bars are multiplied back into player units, the inverse of the
         ' division used for the duration labels.
-        VideoGrabber1.OpenPlayerAtTimePositions(CType((trimstart * multiplier), Long), CType((trimstop * multiplier), Long), True, False)
+        VideoGrabber1.OpenPlayerAtTimePositions(trimstart * multiplier, trimstop * multiplier, True, False)
         btnTallenna.Enabled = True
     End Sub
 

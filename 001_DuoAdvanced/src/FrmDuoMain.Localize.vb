@@ -1,5 +1,4 @@
 Imports VB = Microsoft.VisualBasic
-Imports VideoGrabberNET4
 Imports System.Runtime.InteropServices
 Imports System.IO
 Imports System.Net.Sockets

@@ -164,16 +164,16 @@ Partial Public Class FrmDuoMain
             ' PlayerTimePosition is divided by multiplier to get whole seconds, so the trackbars
             ' and this label share one seconds scale. TrackBar1_Scroll multiplies back when
             ' seeking.
-            Position1 = Math.Round((VideoGrabber1.PlayerTimePosition _
+            position1 = Math.Round((VideoGrabber1.PlayerTimePosition _
                                     / multiplier)) + 1
             ' The position is in seconds, and dividing by 60 * 60 * 24 turns it into a fraction of
             ' a day for FromOADate. For example, 3725 s gives 0.0431 days, shown as 01:02:05. Only
             ' the hour of the day is shown, so 24 hours or more starts again from 00.
-            lblDuration1.Text = Format(DateTime.FromOADate(Position1 / (60 * 60 * 24)), "HH:mm:ss")
+            lblDuration1.Text = Format(DateTime.FromOADate(position1 / (60 * 60 * 24)), "HH:mm:ss")
             'NOTES: Must be at least 1 seconds to avoid negative playback times!!
         ElseIf transmit = True Then
-            Position2 = Math.Round((VideoGrabber2.PlayerTimePosition / multiplier))
-            lblDuration2.Text = Format(DateTime.FromOADate(Position2 / (60 * 60 * 24)), "HH:mm:ss")
+            position2 = Math.Round((VideoGrabber2.PlayerTimePosition / multiplier))
+            lblDuration2.Text = Format(DateTime.FromOADate(position2 / (60 * 60 * 24)), "HH:mm:ss")
         End If
     End Sub
 
@@ -284,17 +284,15 @@ Partial Public Class FrmDuoMain
 
 
     Private Sub TrackBar3_ValueChanged(sender As Object, e As EventArgs) Handles TrackBar3.ValueChanged
-        Dim aalku As Double = TrackBar3.Value
         lblAlkuaika.ForeColor = Color.Gray '-->jos kone vetävä niin harmaa fontti
         ' This uses the same seconds-to-day-fraction conversion as the duration labels. A value of
         ' 90 shows as 00:01:30.
-        lblAlkuaika.Text = Format(DateTime.FromOADate(aalku / (60 * 60 * 24)), "HH:mm:ss")
+        lblAlkuaika.Text = Format(DateTime.FromOADate(TrackBar3.Value / (60 * 60 * 24)), "HH:mm:ss")
     End Sub
 
     Private Sub TrackBar4_ValueChanged(sender As Object, e As EventArgs) Handles TrackBar4.ValueChanged
-        Dim aloppu As Double = TrackBar4.Value
         lblLoppuaika.ForeColor = Color.Gray
-        lblLoppuaika.Text = Format(DateTime.FromOADate(aloppu / (60 * 60 * 24)), "HH:mm:ss")
+        lblLoppuaika.Text = Format(DateTime.FromOADate(TrackBar4.Value / (60 * 60 * 24)), "HH:mm:ss")
     End Sub
 
     ''' <summary>

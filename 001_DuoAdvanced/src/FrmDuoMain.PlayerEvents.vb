@@ -179,7 +179,7 @@ Partial Public Class FrmDuoMain
 
             DwmIsCompositionEnabled(compositionEnabled)
             If compositionEnabled > 0 Then
-                Dim hr As Integer = DwmExtendFrameIntoClientArea(Me.Handle, myMargins)
+                DwmExtendFrameIntoClientArea(Me.Handle, myMargins)
             Else
                 ' No DWM
                 Me.BackColor = Color.LightGray
@@ -291,9 +291,8 @@ Partial Public Class FrmDuoMain
         End If
 
 
-        Dim check = VideoGrabber1.AudioRenderersCount
         ' Fewer than three audio renderers is treated as no usable playback device.
-        If check < 3 Then
+        If VideoGrabber1.AudioRenderersCount < 3 Then
             MsgBox(StringEnum.loc.Text(StringEnum.TextId.msgPlaybackDeviceNotAvailable, "It looks like there are no sound playback devices connected or enabled. This will have an effect on sound playback. Please connect or enable the speakers or headphones to hear the audio output."), , Application.ProductName)
         End If
         Exit Sub
@@ -777,7 +776,7 @@ Err:
             ' Unticking the box runs this handler again, which must not refuse a second time.
             If chkPip.Checked = False Then Exit Sub
             chkPip.CheckState = CheckState.Unchecked
-            Dim check = MsgBox(StringEnum.loc.Text(StringEnum.TextId.msgPipNotAvailableForAudio, "PiP cannot be used for audio files."), , Application.ProductName)
+            MsgBox(StringEnum.loc.Text(StringEnum.TextId.msgPipNotAvailableForAudio, "PiP cannot be used for audio files."), , Application.ProductName)
 
         Else
 
@@ -785,10 +784,10 @@ Err:
             ' trkPipsize steps are scaled against a fifth of 2.5. Step 0 becomes 0.6 and step 3
             ' becomes 2.5, so the top step fills the whole frame. For 1280x720 at step 1 the
             ' overlay is 512x288 at x 763, y 427, which is 5 px in from the bottom-right corner.
-            Dim newcsng As Single = trkPipsize.Value
+            Dim pipScale As Single = trkPipsize.Value
 
-            If newcsng = 0 Then newcsng = 0.6
-            If newcsng = 3 Then newcsng = 2.5
+            If pipScale = 0 Then pipScale = 0.6
+            If pipScale = 3 Then pipScale = 2.5
 
             ' Player 1 is stopped here and preview is started at the end, so toggling PiP always
             ' leaves player 1 in preview.
@@ -798,12 +797,12 @@ Err:
 
             ' Storing into Long rounds to the nearest whole pixel, with halves going to even. For
             ' example, 720 / 2.5 * 0.6 = 172.8 becomes 173.
-            heightPip = height1 / 2.5 * newcsng
-            widthPip = width1 / 2.5 * newcsng
+            heightPip = height1 / 2.5 * pipScale
+            widthPip = width1 / 2.5 * pipScale
 
             ' At 2.5 the overlay is as large as the frame, so the 5 px margin is dropped to keep
             ' it at 0,0 rather than pushing it off the top-left.
-            If newcsng <> 2.5 Then
+            If pipScale <> 2.5 Then
                 yPip = height1 - (heightPip + 5)
                 xPip = width1 - (widthPip + 5)
             Else

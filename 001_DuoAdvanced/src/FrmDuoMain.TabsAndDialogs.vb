@@ -3,7 +3,6 @@
 Imports System.IO
 Imports System.ComponentModel
 Imports System.Globalization
-Imports StringEnum
 
 #End Region
 
@@ -29,7 +28,7 @@ Partial Public Class FrmDuoMain
             VideoGrabber2.VideoSource_FileOrURL = OpenFileDialog2.FileName.ToString
             ' Each newly opened file streams from its start.
             startStreamFrom = 0
-            VideoGrabber2.VideoSource_FileOrURL_StartTime = CType(startStreamFrom, Long)
+            VideoGrabber2.VideoSource_FileOrURL_StartTime = startStreamFrom
             VideoGrabber2.VideoSource_FileOrURL_StopTime = -1
             statuslabel2a.Text = VideoGrabber2.VideoSource_FileOrURL
             btnGotransmit.Enabled = False
@@ -108,7 +107,6 @@ virhe:
             VideoGrabber1.Reencoding_UseAudioCompressor = True
         End If
         ' trimstart and trimstop are scaled by multiplier before being handed to the reencoder.
-        ' While multiplier still has its default of 0, both times become 0.
         VideoGrabber1.Reencoding_StartTime = trimstart * multiplier
         VideoGrabber1.Reencoding_StopTime = trimstop * multiplier
 
@@ -333,8 +331,7 @@ virhe:
             statuslabel2a.Text = loc.Text(TextId.staNoFile, "No file")
             VideoGrabber1.MuteAudioRendering = True 'mute audio
             btnMute1.Image = My.Resources.btnMute
-            ' Assigning 1 to a Boolean stores True.
-            mute1 = 1
+            mute1 = True
 
             Timer1.Enabled = True
             pictAudio1.Visible = False

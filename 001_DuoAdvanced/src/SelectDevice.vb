@@ -40,17 +40,15 @@ Public Class SelectDevice
     comboVideodevice.Items.Clear()
     comboAudiodevice.Items.Clear()
 
-    Dim str1 As String = mainFormRef.VideoGrabber1.VideoDevices
     Dim VideoDevices() As String
-    VideoDevices = Split(str1, vbNewLine)
+    VideoDevices = Split(mainFormRef.VideoGrabber1.VideoDevices, vbNewLine)
 
     comboVideodevice.Items.AddRange(VideoDevices)
     ' Assumes the combo order matches the grabber's device indexes.
     comboVideodevice.SelectedIndex = mainFormRef.VideoGrabber1.VideoDevice
 
-    Dim str2 As String = mainFormRef.VideoGrabber1.AudioDevices
     Dim AudioDevices() As String
-    AudioDevices = Split(str2, vbNewLine)
+    AudioDevices = Split(mainFormRef.VideoGrabber1.AudioDevices, vbNewLine)
 
     comboAudiodevice.Items.AddRange(AudioDevices)
     comboAudiodevice.SelectedIndex = mainFormRef.VideoGrabber1.AudioDevice
@@ -113,8 +111,8 @@ VirheError:
     virhevastaus = MsgBox(StringEnum.loc.Text(StringEnum.TextId.msgErrorCode, "Error code: ") & Err.Number & ". " & Err.Description & vbCr & _
                           StringEnum.loc.Text(StringEnum.TextId.msgWannaStopExecution, "Do you wish to stop execution of this program? Click 'No' if you wish to continue despite of the error."), MsgBoxStyle.YesNo, StringEnum.loc.Text(StringEnum.TextId.msgTitleError, "Error"))
 
-    ' 6 is the Yes answer: Yes quits the whole application, No returns to the failing routine.
-    If virhevastaus = 6 Then
+    ' Yes quits the whole application, No returns to the failing routine.
+    If virhevastaus = vbYes Then
       Err.Clear()
       Application.Exit()
     Else

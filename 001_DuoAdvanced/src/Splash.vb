@@ -42,8 +42,8 @@ Public Class Splash
         ' CreateRoundRectRgn leaves out the right and bottom edges, so one is added to each to
         ' cover the whole form. 11 is the width and height of the corner ellipse.
         Dim hRgnWindow As IntPtr = _
-            CType(CreateRoundRectRgn(0, 0, Me.Width + 1, _
-            Me.Height + 1, 11, 11), IntPtr)
+            CreateRoundRectRgn(0, 0, Me.Width + 1, _
+            Me.Height + 1, 11, 11)
         Me.Region = Region.FromHrgn(hRgnWindow)
 
         DeleteObject(hRgnWindow)
