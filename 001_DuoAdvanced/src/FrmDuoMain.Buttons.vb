@@ -369,7 +369,7 @@ Virhe:
         'Flv-toistin pysäytetään ja kuvan transmit tehdään uudestaan.
         Tabcontrol1.SelectedTab = tabSend
         VideoGrabber2.ClosePlayer()
-        VideoGrabber2.VideoSource = VidGrab.TVideoSource.vsFileOrURL
+        VideoGrabber2.VideoSource = VidGrab.TVideoSource.vs_VideoFileOrURL
         VideoGrabber2.VideoSource_FileOrURL = filename
         statuslabel2a.Text = VideoGrabber2.VideoSource_FileOrURL
         lblStreamURL.Text = VideoGrabber2.StreamingURL
@@ -488,13 +488,13 @@ Virhe:
     Private Sub btnPlay2b_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPlay2b.Click
         VideoGrabber2.ResetPreview()
         If rbtnFileSource.Checked Then
-            VideoGrabber2.VideoSource = VidGrab.TVideoSource.vsFileOrURL
+            VideoGrabber2.VideoSource = VidGrab.TVideoSource.vs_VideoFileOrURL
         End If
         If rbtnScreenSource.Checked Then
-            VideoGrabber2.VideoSource = VidGrab.TVideoSource.vsScreenCapture
+            VideoGrabber2.VideoSource = VidGrab.TVideoSource.vs_ScreenRecording
         End If
         If rbtnVideoSource.Checked Then
-            VideoGrabber2.VideoSource = VidGrab.TVideoSource.vsVideoCapture
+            VideoGrabber2.VideoSource = VidGrab.TVideoSource.vs_VideoCaptureDevice
         End If
         If filePreset Then
             VideoGrabber2.VideoSource_FileOrURL = fileNamePreset
@@ -577,7 +577,7 @@ Virhe:
             ' window is captured.
             VideoGrabber2.StopPreview()
             VideoGrabber2.SetWindowRecordingByName(myWindowSelector2.SelectedWindowName, True) 'true=will bring window to the top of the display order
-            VideoGrabber2.VideoSource = VidGrab.TVideoSource.vsScreenCapture
+            VideoGrabber2.VideoSource = VidGrab.TVideoSource.vs_ScreenRecording
             VideoGrabber2.StartPreview()
             btnOpenfile2.Visible = False
             btnLopeta.Enabled = True

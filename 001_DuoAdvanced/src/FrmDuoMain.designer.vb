@@ -792,7 +792,7 @@ Partial Class FrmDuoMain
         Me.VideoGrabber2.VideoRendererExternal = VidGrab.TVideoRendererExternal.None
         Me.VideoGrabber2.VideoRendererExternalIndex = -1
         Me.VideoGrabber2.VideoSize = -1
-        Me.VideoGrabber2.VideoSource = VidGrab.TVideoSource.Capture
+        Me.VideoGrabber2.VideoSource = VidGrab.TVideoSource.vs_VideoCaptureDevice
         Me.VideoGrabber2.VideoSource_FileOrURL = ""
         Me.VideoGrabber2.VideoSource_FileOrURL_StartTime = CType(-1, Long)
         Me.VideoGrabber2.VideoSource_FileOrURL_StopTime = CType(-1, Long)
@@ -2172,7 +2172,7 @@ Partial Class FrmDuoMain
         Me.VideoGrabber1.VideoRendererExternal = VidGrab.TVideoRendererExternal.None
         Me.VideoGrabber1.VideoRendererExternalIndex = -1
         Me.VideoGrabber1.VideoSize = My.MySettings.Default.Videosize1
-        Me.VideoGrabber1.VideoSource = VidGrab.TVideoSource.Capture
+        Me.VideoGrabber1.VideoSource = VidGrab.TVideoSource.vs_VideoCaptureDevice
         Me.VideoGrabber1.VideoSource_FileOrURL = ""
         Me.VideoGrabber1.VideoSource_FileOrURL_StartTime = CType(-1, Long)
         Me.VideoGrabber1.VideoSource_FileOrURL_StopTime = CType(-1, Long)

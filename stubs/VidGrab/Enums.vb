@@ -218,13 +218,9 @@ Namespace VidGrab
     End Enum
 
     Public Enum TVideoSource
-        vsFileOrURL
-        vsScreenCapture
-        vsVideoCapture
-        vs_ScreenRecording = vsScreenCapture
-        vs_VideoCaptureDevice = vsVideoCapture
-        vs_VideoFileOrURL = vsFileOrURL
-        Capture = vsVideoCapture
+        vs_VideoFileOrURL
+        vs_ScreenRecording
+        vs_VideoCaptureDevice
     End Enum
 
     Public Enum TVuMeter

@@ -108,7 +108,7 @@ Namespace VidGrab
                 End Try
                 _listener = listener
                 _sendPaused = False
-                Dim source As String = If(VideoSource = TVideoSource.vsFileOrURL, If(VideoSource_FileOrURL, ""), "")
+                Dim source As String = If(VideoSource = TVideoSource.vs_VideoFileOrURL, If(VideoSource_FileOrURL, ""), "")
                 Dim startTime As Long = VideoSource_FileOrURL_StartTime
                 _servingFile = IO.File.Exists(source)
                 _servedFrom = startTime
