@@ -1,7 +1,6 @@
 Imports VB = Microsoft.VisualBasic
 Imports System.Runtime.InteropServices
 Imports System.IO
-Imports System.Net.Sockets
 Imports Pridelio
 Imports System.Text
 

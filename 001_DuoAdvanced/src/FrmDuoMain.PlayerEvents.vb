@@ -1,16 +1,10 @@
 Imports System.Runtime.InteropServices
 Imports System.Math
-Imports System.Runtime.InteropServices.Marshal
 Imports Microsoft.Win32
-Imports System.IO.Ports
 Imports System
-Imports System.Net.Sockets
-Imports System.Timers
-Imports System.Windows.Input
 Imports Pridelio.ActivationTool
 Imports Pridelio.Shared
 Imports VidGrab
-Imports System.Threading.ManualResetEvent
 
 
 'Main app...uses VideoGrabber com object
